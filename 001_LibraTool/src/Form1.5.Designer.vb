@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Guna2Panel1 As Guna.UI2.WinForms.Guna2Panel
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents SettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Guna2Panel2 As Guna.UI2.WinForms.Guna2Panel
+    Friend WithEvents LeftPanel As Guna.UI2.WinForms.Guna2Panel
+    Friend WithEvents RightPanel As Guna.UI2.WinForms.Guna2Panel
+    Friend WithEvents Guna2Panel5 As Guna.UI2.WinForms.Guna2Panel
+    Friend WithEvents MeasurePage As TabPage
+    Friend WithEvents RightDockChecked As Guna.UI2.WinForms.Guna2ImageCheckBox
+    Friend WithEvents gbMeasureWeight As Guna.UI2.WinForms.Guna2GroupBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents tbMeasureWeight As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents gbMeasureInfos As Guna.UI2.WinForms.Guna2GroupBox
+    Friend WithEvents slbPartner As Label
+    Friend WithEvents slbLicensePlate As Label
+    Friend WithEvents slbDriver As Label
+    Friend WithEvents slbRoba As Label
+    Friend WithEvents btnSendWeightData As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents adgLockedMeasureHistory As Zuby.ADGV.AdvancedDataGridView
+    Friend WithEvents btnSetMeasureLock As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents SerialPort1 As IO.Ports.SerialPort
+    Friend WithEvents btnViewCameraImages As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents cbIsEmptyMeasure As Guna.UI2.WinForms.Guna2CheckBox
+    Friend WithEvents btnToPartnersTab As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents btnToMeasureTab As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents adgProducts As Zuby.ADGV.AdvancedDataGridView
+    Friend WithEvents btnToRegistrationsTab As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents btnToDriversTab As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents adgPartners As Zuby.ADGV.AdvancedDataGridView
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents adgDrivers As Zuby.ADGV.AdvancedDataGridView
+    Friend WithEvents btnToProductsTab As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents adgRegistrations As Zuby.ADGV.AdvancedDataGridView
+    Friend WithEvents tbNewProductName As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents btnUploadProduct As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents tbNewPartner As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents btnToMeasures As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents btnDelete As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents adgUnlockedMeasureHistory As Zuby.ADGV.AdvancedDataGridView
+    Friend WithEvents tbProductId As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents btnUpdateProduct As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents btnCloseEdit As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents btnDeleteProduct As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents Label4 As Label
+End Class

@@ -1,0 +1,62 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbPartnerPhone As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents btnPrintDocument As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage7 As TabPage
+    Friend WithEvents tbHektoControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents cbHekto As Guna.UI2.WinForms.Guna2CheckBox
+    Friend WithEvents tbTemperatureControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbPrimesaControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbVlagaControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbAflatoxControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbHektolitar As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents lblHektolitar As Label
+    Friend WithEvents tbMinPrimesaControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbMinVlagaControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbMinHektoControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbMinTemperatureControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbMinAflatoxControl As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Guna2GroupBox1 As Guna.UI2.WinForms.Guna2GroupBox
+    Friend WithEvents tbSimulacijaAflatoxin As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbSimulacijaHektolitar As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbSimulacijaPrimesa As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents tbSimulacijaVlaga As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents btnSimulacija As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents lblSimulacijaAflatoxinPercent As Label
+    Friend WithEvents lblSimulacijaHektolitarPercent As Label
+    Friend WithEvents lblSimulacijaPrimesaPercent As Label
+    Friend WithEvents lblSimulacijaVlagaPercent As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents lblSimulacijaHektolitarKG As Label
+    Friend WithEvents lblSimulacijaPrimesaKG As Label
+    Friend WithEvents lblSimulacijaVlagaKG As Label
+    Friend WithEvents Guna2GroupBox2 As Guna.UI2.WinForms.Guna2GroupBox
+    Friend WithEvents rbProdaja As Guna.UI2.WinForms.Guna2RadioButton
+    Friend WithEvents rbOtkup As Guna.UI2.WinForms.Guna2RadioButton
+    Friend WithEvents RVVagarskaPotvrda As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents RVVagarskaList As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Timervaga2 As Timer
+    Friend WithEvents tcMain As CustomTabControl
+    Friend WithEvents Label19 As Label
+    Friend WithEvents tbPartnerBrojGazdinstva As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents tbPartnerJmbg As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents tbMPartner As TextBox
+    Friend WithEvents tbMRegistracija As TextBox
+    Friend WithEvents tbMProduct As TextBox
+    Friend WithEvents tbMVozac As TextBox
+    Friend WithEvents lblSecond As Label
+    Friend WithEvents Label31 As Label
+    Friend WithEvents Guna2Button1 As Guna.UI2.WinForms.Guna2Button
+
+End Class

@@ -1,0 +1,185 @@
+Imports MySql.Data.MySqlClient
+Imports System.IO
+Imports System.Data
+
+Imports System.Net.Http
+
+Imports Newtonsoft.Json.Linq
+Imports Newtonsoft.Json
+Imports System.Security.Cryptography
+Imports Emgu.CV.Structure
+Imports Emgu.CV
+Imports Emgu.CV.CvEnum
+Imports System.Drawing.Imaging
+
+Module Kamere
+
+    Public activeCameras As Integer
+    ''' <summary>
+    ''' Loads every kamere row into camerasFromDB and returns it; on any error it returns Nothing
+    ''' and camerasFromDB keeps its old value.
+    ''' </summary>
+    Function getAllCameras()
+        Dim connSettingsDatabase As MySqlConnection = New MySqlConnection(GlobalisParameterek.connSettingsDatabase)
+
+        Dim selectQuery As String = "SELECT * FROM kamere"
+
+        Try
+            Using selectCommand As MySqlCommand = New MySqlCommand(selectQuery, connSettingsDatabase)
+                Using adapter As MySqlDataAdapter = New MySqlDataAdapter(selectCommand)
+                    Dim dataTable As DataTable = New DataTable()
+                    ' Fill opens the closed connection itself and closes it afterwards, so no
+                    ' explicit Open is needed.
+                    adapter.Fill(dataTable)
+                    camerasFromDB = dataTable
+                    Return dataTable
+
+                End Using
+            End Using
+        Catch ex As Exception
+
+        End Try
+
+
+        connSettingsDatabase.Close()
+    End Function
+    Function checkActiveCameras()
+
+        ' The saved list is replaced so links from an earlier run never linger in the count.
+        My.Settings.CamerasArray = New System.Collections.Specialized.StringCollection()
+        My.Settings.Save()
+
+        ' camerasFromDB must already be filled, as getAllCameras does; iterating Nothing throws.
+        For Each c In camerasFromDB.Rows
+
+            Dim camID = c(0)
+            Dim camIDerint = c(1).ToString
+
+
+            Dim camLink = c(2).ToString
+
+            Dim delayTime As Integer = 3000  ' Delay time in milliseconds
+            Dim startTime As DateTime = DateTime.Now()
+
+            Try
+
+
+
+                My.Settings.CamerasArray.Add(camLink)
+
+            Catch ex As Exception
+
+            End Try
+
+
+        Next
+
+        activeCameras = My.Settings.CamerasArray.Count
+
+    End Function
+
+
+    Function viewLocalCameras()
+        ImageShow.tlImages.AutoScroll = False
+
+
+        Dim aktualisKamerasingle = 0
+        Dim aktualisKameraSor = 0
+        Dim aktualisKameraOszlop = 0
+
+        For Each kamera In My.Settings.CamerasArray
+            ' Two trailing characters are dropped in all before the rest is opened as the capture
+            ' source.
+            kamera = kamera.Remove(kamera.Length - 1)
+            Dim link = kamera.Remove(kamera.Length - 1)
+
+
+            Dim capture As New Capture(link)
+
+            Dim imageBox As New Emgu.CV.UI.ImageBox()
+            imageBox.SizeMode = PictureBoxSizeMode.Zoom
+            imageBox.Dock = DockStyle.Fill
+            imageBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+
+
+            imageBox.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+            ' Placement follows list order: 0 top left, 1 top right, 2 bottom left, 3 bottom
+            ' right; other entries get no box.
+            If aktualisKamerasingle = 0 Then
+
+                ImageShow.ImageBox1.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+            ElseIf aktualisKamerasingle = 1 Then
+                ImageShow.ImageBox2.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+
+            ElseIf aktualisKamerasingle = 2 Then
+
+                ImageShow.ImageBox3.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+
+            ElseIf aktualisKamerasingle = 3 Then
+                ImageShow.ImageBox4.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+
+            End If
+
+
+            aktualisKamerasingle = aktualisKamerasingle + 1
+
+
+
+
+
+        Next
+    End Function
+    Function sendImagesToDB(merenjeID As Integer)
+        Dim connSettingsDatabase As MySqlConnection = New MySqlConnection(connNormalDatabase)
+        Dim insertQuery As String = "INSERT INTO merenjeslike (ImageFile, MerenjeId, CameraID) VALUES (@ImageFile, @MerenjeId, @CameraID)"
+
+        ' A connection failure here reaches the caller; the first insert error ends the loop
+        ' silently.
+        connSettingsDatabase.Open()
+        Try
+            For Each kamera In My.Settings.CamerasArray
+
+
+                Dim capture As New Capture(kamera.Remove(kamera.Length - 1))
+                Dim frame As Mat = capture.QueryFrame()
+
+
+
+                Dim fileContent As Byte() = MatToByteArray(frame)
+
+                Using insertCommand As MySqlCommand = New MySqlCommand(insertQuery, connSettingsDatabase)
+                    Using insertAdapter As MySqlDataAdapter = New MySqlDataAdapter(insertCommand)
+
+                        insertCommand.Parameters.AddWithValue("@ImageFile", fileContent)
+                        insertCommand.Parameters.AddWithValue("@MerenjeId", merenjeID)
+                        ' The entry's last character becomes CameraID; the entry without it was
+                        ' opened as the capture URL.
+                        insertCommand.Parameters.AddWithValue("@CameraID", kamera.Last)
+
+
+                        insertCommand.ExecuteNonQuery()
+
+
+                    End Using
+
+
+                End Using
+            Next
+        Catch ex As Exception
+
+        End Try
+
+
+        connSettingsDatabase.Close()
+    End Function
+    Private Function MatToByteArray(ByVal mat As Mat) As Byte()
+        Using stream As New MemoryStream()
+            mat.Bitmap.Save(stream, ImageFormat.Jpeg)
+            Return stream.ToArray()
+        End Using
+    End Function
+
+
+
+
+End Module
