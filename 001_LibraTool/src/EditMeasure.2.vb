@@ -3,15 +3,12 @@ Imports System.Data.Common
 ''' <summary>
 ''' Modal dialog opened from Form1; its controls come from the designer partial.
 ''' </summary>
-Public Class EditMeasure
+Partial Public Class EditMeasure
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
 
     End Sub
 
     Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs)
 
-    End Sub
-
-    Private Sub EditMeasure_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
 
-Public Class EditMeasure
+Partial Public Class EditMeasure
     Private Sub EditMeasure_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         getMeasures()
     End Sub

@@ -87,8 +87,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing the main window ends the whole application, including any open dialogs.
-        Application.Exit()
+        ' Closing the main window ends the whole application, including any open dialogs. Mono's
+        ' Application.Exit raises FormClosing again, so that call is not repeated.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
 

@@ -507,6 +507,7 @@ Partial Public Class Form1
                 End If
             End Using
         End If
+        If ZatvarajAplikacija Then Me.Close()
     End Sub
 
     Private Sub OnMeresErkezett(eredmeny As NedvettsegEredmeny) Handles nedvesselgMero.MeresErkezett

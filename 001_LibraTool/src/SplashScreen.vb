@@ -50,8 +50,7 @@ Public Class SplashScreen
         Await Task.Delay(500)
         Guna2ProgressBar1.Value = 100
 
-        Dim Login2 As New Login
-        Login2.Show()
+        Login.Show()
         ' Hidden, not closed, and only after the login is already shown.
         Me.Hide()
     End Sub

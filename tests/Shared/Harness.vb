@@ -74,6 +74,16 @@ Public Module Harness
         End Try
     End Function
 
+    ''' <summary>Takes up the quit message that Application.Exit leaves behind (where the code
+    ''' closes the program), which would otherwise end the next dialog at once.</summary>
+    Public Sub TakeQuitMessage()
+        Using f As New Form, t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub() f.Close()
+            t.Start()
+            f.ShowDialog()
+        End Using
+    End Sub
+
     ''' <summary>Lets the form's timers and posted calls run for a while.</summary>
     Public Sub Pump(milliseconds As Integer)
         Dim until = Date.Now.AddMilliseconds(milliseconds)
