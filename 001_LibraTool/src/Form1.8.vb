@@ -178,9 +178,9 @@ Partial Public Class Form1
         Dim selectedId = GlobalisParameterek.GetSelectedIdFromTextBox(textbox)
         ' Empty text never triggers the switch, so leaving a blank field stays on the current tab.
         If String.IsNullOrEmpty(selectedId) AndAlso textbox.Text.Length > 0 Then
+            GlobalisParameterek.newDataFromMeasure = isNewFromMeasure
             tcMain.SelectTab(tcIndex)
             outterTextBox.Text = textbox.Text
-            GlobalisParameterek.newDataFromMeasure = isNewFromMeasure
         End If
     End Function
 
