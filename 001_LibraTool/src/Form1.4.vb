@@ -25,6 +25,7 @@ Partial Public Class Form1
         tbNewPartner.Clear()
         tbPartnerId.Clear()
         tbPartnerPhone.Clear()
+        txtParnterPIB.Clear()
         tbNewDriver.Clear()
         tbDriverId.Clear()
         tbNewProductName.Clear()

@@ -162,6 +162,7 @@ Partial Public Class Form1
             ' Runs after every change to the partner list (insert, update, delete).
             setTextBoxes(tbMPartner, partneriFromDB)
 
+            tbNewPartner.Clear()
             tbPartnerPhone.Clear()
             tbPartnerJmbg.Clear()
             tbPartnerBrojGazdinstva.Clear()
@@ -173,6 +174,8 @@ Partial Public Class Form1
             btnToProductsTab.Enabled = True
             btnToRegistrationsTab.Enabled = True
             btnViewCameraImages.Enabled = True
+            ' Like globalUploadButton: a partner added from the measure screen returns there.
+            If newDataFromMeasure Then tcMain.SelectTab(0)
 
         Else
             MessageBox.Show("Mora se uneti partner ime.")
@@ -229,6 +232,7 @@ Partial Public Class Form1
             tbPartnerBrojGazdinstva.Clear()
             tbPartnerJmbg.Clear()
             tbPartnerPhone.Clear()
+            txtParnterPIB.Clear()
             adgPartners.ClearSelection()
             tbNewPartner.Focus()
 
@@ -258,6 +262,7 @@ Partial Public Class Form1
         tbPartnerBrojGazdinstva.Clear()
         tbPartnerJmbg.Clear()
         tbPartnerPhone.Clear()
+        txtParnterPIB.Clear()
 
         btnToDriversTab.Enabled = True
         btnToMeasureTab.Enabled = True

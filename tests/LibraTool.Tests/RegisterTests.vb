@@ -1,0 +1,260 @@
+Imports LibraTool
+
+' The registers on Form1's tabs: products (with their quality checks, limits, crop category and the
+' deduction simulation), partners, drivers and plates; and the tab switching between them.
+<Collection("LibraTool")>
+Public Class RegisterTests
+
+    ''' <summary>Selects the row the way the user's first click does, then runs the grid's
+    ''' double-click handler.</summary>
+    Private Shared Sub DoubleClickRow(f As Form1, grid As DataGridView, row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        CallPrivate(f, grid.Name & "_CellDoubleClick", grid, New DataGridViewCellEventArgs(1, row))
+    End Sub
+
+    Private Shared Function Settings(table As String) As DataTable
+        Return Sql("SELECT * FROM libratool_settings." & table & " ORDER BY ID")
+    End Function
+
+    <Fact>
+    Public Sub AProductIsAddedEditedUpdatedClosedAndDeletedOnlyOnYes()
+        Dim f = Admin()
+        f.btnToProductsTab.PerformClick()
+        f.tbNewProductName.Text = "Psenica ozima"
+        Assert.NotNull(f.tbNewProductName.IconRight)
+        f.cbVlaga.Checked = True
+        Assert.True(f.tbVlagaControl.Enabled And f.tbMinVlagaControl.Enabled)
+        Assert.False(f.tbHektoControl.Enabled Or f.tbMinHektoControl.Enabled)
+        f.tbVlagaControl.Text = "14"
+        f.tbMinVlagaControl.Text = "-2"
+        f.btnUploadProduct.PerformClick()
+        Dim row = Settings("artikli").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"Psenica ozima", True, False, 14.0, 0.0, "psenica"}, {row("Naziv"), row("Vlaga"), row("Hektolitar"), row("VlagaControl"), row("VlagaMinControl"), row("Kategorija")})
+        Assert.Contains("Psenica ozima", f.tbMProduct.AutoCompleteCustomSource.Cast(Of String))
+        Assert.Equal("14%", f.adgProducts.Rows(0).Cells("Vlaga Gornja Granica").FormattedValue)
+        Assert.Equal({"", "0", "False"}, {f.tbNewProductName.Text, f.tbVlagaControl.Text, f.cbVlaga.Checked.ToString})
+
+        DoubleClickRow(f, f.adgProducts, 0)
+        Assert.Equal({row("ID").ToString, "Psenica ozima", "14"}, {f.tbProductId.Text, f.tbNewProductName.Text, f.tbVlagaControl.Text})
+        Assert.True(f.cbVlaga.Checked)
+        Assert.False(f.adgProducts.Enabled Or f.btnUploadProduct.Enabled)
+        Assert.True(f.btnUpdateProduct.Enabled And f.btnDeleteProduct.Enabled And f.btnCloseEdit.Enabled)
+        f.tbNewProductName.Text = "Kukuruz"
+        f.tbVlagaControl.Text = "15"
+        f.btnUpdateProduct.PerformClick()
+        row = Settings("artikli").Rows(0)
+        Assert.Equal({"Kukuruz", 15.0, "kukuruz"}, {row("Naziv"), row("VlagaControl"), row("Kategorija")})
+        Assert.True(f.adgProducts.Enabled)
+
+        DoubleClickRow(f, f.adgProducts, 0)
+        f.btnCloseEdit.PerformClick()
+        Assert.Equal({"", ""}, {f.tbProductId.Text, f.tbNewProductName.Text})
+        Assert.True(f.adgProducts.Enabled)
+        Assert.False(f.btnUpdateProduct.Enabled Or f.btnDeleteProduct.Enabled Or f.btnCloseEdit.Enabled)
+
+        DoubleClickRow(f, f.adgProducts, 0)
+        For Each answer In {DialogResult.No, DialogResult.Yes}
+            Using d As New Dialogs(answer)
+                f.btnDeleteProduct.PerformClick()
+                Assert.Equal({"Sigurno brises?"}, d.Texts)
+            End Using
+            Assert.Equal(If(answer = DialogResult.No, 1, 0), Settings("artikli").Rows.Count)
+        Next
+        Assert.Equal(0, f.adgProducts.Rows.Count)
+    End Sub
+
+    <Theory>
+    <InlineData("Kukorica", "kukuruz")>
+    <InlineData("Buza", "psenica")>
+    <InlineData("napraforgo", "suncokret")>
+    <InlineData("Uljana repce", "repice")>
+    <InlineData("Arpa", "jecam")>
+    <InlineData("Kukuruz psenica", "kukuruz")>
+    <InlineData("Soja", "NULL")>
+    Public Sub TheNameSetsTheCropCategoryAndItsIcon(name As String, category As String)
+        Using f As New Form1
+            f.tbNewProductName.Text = name
+            Assert.Equal(category, GlobalisParameterek.newProductCategory)
+            Assert.Equal(category <> "NULL", f.tbNewProductName.IconRight IsNot Nothing)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSimulationShowsTheDeductionsOnTenTonnesAndAnEmptyBoxFails()
+        Dim f = Admin()
+        f.btnToProductsTab.PerformClick()
+        f.tbNewProductName.Text = "Kukuruz"
+        f.tbVlagaControl.Text = "14"
+        f.tbPrimesaControl.Text = "2"
+        f.tbSimulacijaVlaga.Text = "16"
+        f.tbSimulacijaPrimesa.Text = "3"
+        f.btnSimulacija.PerformClick()
+        Dim labels = {f.lblSimulacijaVlagaPercent, f.lblSimulacijaPrimesaPercent, f.lblSimulacijaHektolitarPercent,
+                      f.lblSimulacijaVlagaKG, f.lblSimulacijaPrimesaKG, f.lblSimulacijaHektolitarKG}
+        Assert.Equal("-2%|-1%|0%|-200 kg|-100 kg|0 kg", String.Join("|", labels.Select(Function(l) l.Text)))
+        f.tbSimulacijaHektolitar.Text = ""
+        Assert.Throws(Of InvalidCastException)(Sub() f.btnSimulacija.PerformClick())
+        Assert.Equal("-2%", f.lblSimulacijaVlagaPercent.Text)
+    End Sub
+
+    ''' <summary>limits: moisture upper and lower, impurity upper and lower, hectolitre upper and
+    ''' lower; sample: moisture, impurity, hectolitre; result: the six labels.</summary>
+    <Theory>
+    <InlineData("Psenica", "14 0 2 0 72 76", "13 1 70", "0%|0%|-8%|0 kg|0 kg|-800 kg")>
+    <InlineData("Psenica", "14 0 2 0 72 76", "14 2 74", "0%|0%|-2%|0 kg|0 kg|-200 kg")>
+    <InlineData("Jecam", "14 0 2 0 60 64", "15 4 58", "-1%|-2%|-5%|-100 kg|-200 kg|-500 kg")>
+    <InlineData("Repice", "10 6 6 4 0 0", "8 2 0", "1%|1%|0%|100 kg|100 kg|0 kg")>
+    <InlineData("Repice", "10 6 6 4 0 0", "12 7 0", "-2%|-3%|0%|-200 kg|-300 kg|0 kg")>
+    <InlineData("Repice", "10 6 6 4 0 0", "5 4 0", "1%|0%|0%|100 kg|0 kg|0 kg")>
+    <InlineData("Suncokret", "8 6 2 0 0 0", "7 3 0", "1%|-1%|0%|100 kg|-100 kg|0 kg")>
+    <InlineData("Suncokret", "8 6 2 0 0 0", "5 1 0", "2%|0%|0%|200 kg|0 kg|0 kg")>
+    <InlineData("Soja", "8 6 2 0 72 76", "20 9 60", "0%|0%|0%|0 kg|0 kg|0 kg")>
+    Public Sub TheDeductionRulesOfEachCrop(name As String, limits As String, sample As String, result As String)
+        Using f As New Form1
+            Dim l = limits.Split(" "c), s = sample.Split(" "c)
+            f.tbNewProductName.Text = name
+            f.tbVlagaControl.Text = l(0) : f.tbMinVlagaControl.Text = l(1)
+            f.tbPrimesaControl.Text = l(2) : f.tbMinPrimesaControl.Text = l(3)
+            f.tbHektoControl.Text = l(4) : f.tbMinHektoControl.Text = l(5)
+            f.tbSimulacijaVlaga.Text = s(0) : f.tbSimulacijaPrimesa.Text = s(1) : f.tbSimulacijaHektolitar.Text = s(2)
+            CallPrivate(f, "btnSimulacija_Click", f.btnSimulacija, EventArgs.Empty)
+            Dim labels = {f.lblSimulacijaVlagaPercent, f.lblSimulacijaPrimesaPercent, f.lblSimulacijaHektolitarPercent,
+                          f.lblSimulacijaVlagaKG, f.lblSimulacijaPrimesaKG, f.lblSimulacijaHektolitarKG}
+            Assert.Equal(result, String.Join("|", labels.Select(Function(x) x.Text)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APartnerIsAddedEditedUpdatedClosedAndDeletedOnlyOnYes()
+        Dim f = Admin()
+        Sql("INSERT INTO libratool_settings.partneri (Naziv) VALUES ('Stari')")
+        f.btnToPartnersTab.PerformClick()
+        f.tbNewPartner.Text = "Agro doo"
+        f.tbPartnerPhone.Text = "021555"
+        For Each ch In "010199080001234"
+            CallPrivate(f.tbPartnerJmbg, "WndProc", Message.Create(f.tbPartnerJmbg.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero))
+        Next
+        f.tbPartnerBrojGazdinstva.Text = "77"
+        f.txtParnterPIB.Text = "123456789"
+        f.btnUploadPartner.PerformClick()
+        Dim row = Settings("partneri").Rows(1)
+        Assert.Equal({"Agro doo", "021555", "0101990800012", "77", "123456789"}, {row("Naziv"), row("Telefon"), row("jmbg"), row("brojgazdinstva"), row("pib")})
+        Assert.Equal(2, f.adgPartners.Rows.Count)
+        Assert.Equal({"Stari", "Agro doo"}, f.tbMPartner.AutoCompleteCustomSource.Cast(Of String))
+
+        DoubleClickRow(f, f.adgPartners, 1)
+        Assert.Equal({row("ID").ToString, "Agro doo", "021555", "0101990800012", "77", "123456789"},
+                     {f.tbPartnerId.Text, f.tbNewPartner.Text, f.tbPartnerPhone.Text, f.tbPartnerJmbg.Text, f.tbPartnerBrojGazdinstva.Text, f.txtParnterPIB.Text})
+        Assert.False(f.adgPartners.Enabled Or f.btnUploadPartner.Enabled)
+        f.tbNewPartner.Text = "Agro plus"
+        f.txtParnterPIB.Text = "987654321"
+        f.btnUpdatePartner.PerformClick()
+        row = Settings("partneri").Rows(1)
+        Assert.Equal({"Agro plus", "987654321"}, {row("Naziv"), row("pib")})
+        Assert.Equal({"Stari", "Agro plus"}, f.tbMPartner.AutoCompleteCustomSource.Cast(Of String))
+        Assert.True(f.adgPartners.Enabled)
+
+        DoubleClickRow(f, f.adgPartners, 1)
+        f.btnClosePartnerEdit.PerformClick()
+        Assert.Equal({"", "", "", ""}, {f.tbPartnerId.Text, f.tbNewPartner.Text, f.tbPartnerJmbg.Text, f.txtParnterPIB.Text})
+        Assert.True(f.adgPartners.Enabled)
+
+        DoubleClickRow(f, f.adgPartners, 1)
+        For Each answer In {DialogResult.No, DialogResult.Yes}
+            Using d As New Dialogs(answer)
+                f.btnDeletePartner.PerformClick()
+                Assert.Equal({"Sigurno brises?"}, d.Texts)
+            End Using
+            Assert.Equal(If(answer = DialogResult.No, 2, 1), Settings("partneri").Rows.Count)
+        Next
+        Assert.Equal({"Stari"}, f.tbMPartner.AutoCompleteCustomSource.Cast(Of String))
+    End Sub
+
+    ''' <summary>Drivers and plates: the same register with one name each.</summary>
+    <Theory>
+    <InlineData("Driver", "btnUploadVozac", "tbMVozac", "vozaci", "Ime")>
+    <InlineData("Registration", "btnUploadRegistration", "tbMRegistracija", "registracija", "Naziv")>
+    Public Sub ADriverOrPlateIsAddedEditedUpdatedClosedAndDeletedOnlyOnYes(part As String, upload As String, measureField As String, table As String, column As String)
+        Dim f = Admin()
+        Dim c = Function(name As String) f.Controls.Find(name, True).Single()
+        Dim tbNew = c("tbNew" & part), tbId = c("tb" & part & "Id"), grid = CType(c("adg" & part & "s"), DataGridView)
+        Dim names = Function() CType(c(measureField), TextBox).AutoCompleteCustomSource.Cast(Of String).ToArray()
+        Sql($"INSERT INTO libratool_settings.{table} ({column}) VALUES ('Prvi')")
+        CType(c("btnTo" & part & "sTab"), Button).PerformClick()
+        tbNew.Text = "Marko"
+        CType(c(upload), Button).PerformClick()
+        Assert.Equal({"Prvi", "Marko"}, Settings(table).Rows.Cast(Of DataRow).Select(Function(r) r(column)))
+        Assert.Equal({"Prvi", "Marko"}, names())
+        Assert.Equal({2, ""}, {grid.Rows.Count, tbNew.Text})
+
+        DoubleClickRow(f, grid, 1)
+        Assert.Equal({Settings(table).Rows(1)("ID").ToString, "Marko"}, {tbId.Text, tbNew.Text})
+        Assert.False(grid.Enabled Or c(upload).Enabled)
+        tbNew.Text = "Marko M"
+        CType(c("btnUpdate" & part), Button).PerformClick()
+        Assert.Equal("Marko M", Settings(table).Rows(1)(column))
+        Assert.Equal({"Prvi", "Marko M"}, names())
+
+        DoubleClickRow(f, grid, 1)
+        CType(c("btnClose" & part & "Edit"), Button).PerformClick()
+        Assert.Equal({"", ""}, {tbId.Text, tbNew.Text})
+        Assert.True(grid.Enabled)
+
+        DoubleClickRow(f, grid, 1)
+        For Each answer In {DialogResult.No, DialogResult.Yes}
+            Using d As New Dialogs(answer)
+                CType(c("btnDelete" & part), Button).PerformClick()
+                Assert.Equal({"Sigurno brises?"}, d.Texts)
+            End Using
+            Assert.Equal(If(answer = DialogResult.No, 2, 1), Settings(table).Rows.Count)
+        Next
+        Assert.Equal({"Prvi"}, names())
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingTabsClearsEveryTabsFieldsAndHighlightsItsButton()
+        Dim f = Admin()
+        f.btnToPartnersTab.PerformClick()
+        f.tbNewPartner.Text = "Agro"
+        f.tbPartnerJmbg.Text = "123"
+        f.txtParnterPIB.Text = "456"
+        f.tbNewDriver.Text = "Marko"
+        f.cbVlaga.Checked = True
+        f.tbVlagaControl.Text = "14"
+        f.btnToProductsTab.PerformClick()
+        Assert.Equal(1, f.tcMain.SelectedIndex)
+        Assert.Equal({"", "", "", "", "0"}, {f.tbNewPartner.Text, f.tbPartnerJmbg.Text, f.txtParnterPIB.Text, f.tbNewDriver.Text, f.tbVlagaControl.Text})
+        Assert.False(f.cbVlaga.Checked Or f.tbVlagaControl.Enabled)
+        Dim buttons = {f.btnToMeasureTab, f.btnToProductsTab, f.btnToPartnersTab, f.btnToDriversTab, f.btnToRegistrationsTab}
+        For i = 0 To 4
+            buttons(i).PerformClick()
+            Assert.Equal(i, f.tcMain.SelectedIndex)
+            Assert.Equal(buttons.Select(Function(b, j) j = i), buttons.Select(Function(b) b.Checked))
+            Assert.Equal(buttons.Select(Function(b, j) If(j = i, Color.Black, Color.Transparent)), buttons.Select(Function(b) b.FillColor))
+        Next
+    End Sub
+
+    ''' <summary>A new name left in a measure field opens its register locked to it (tbMLeave);
+    ''' saving or closing there returns to the measure tab and frees the navigation.</summary>
+    <Fact>
+    Public Sub SavingOrClosingARegisterOpenedFromTheMeasureScreenReturnsThere()
+        Dim f = Admin()
+        Dim registers = {({"tbMPartner", "TextBox2_Leave", "btnUploadPartner", "btnClosePartnerEdit", "partneri"}),
+                         ({"tbMProduct", "TextBox3_Leave", "btnUploadProduct", "btnCloseEdit", "artikli"}),
+                         ({"tbMVozac", "TextBox2_Leave_1", "btnUploadVozac", "btnCloseDriverEdit", "vozaci"}),
+                         ({"tbMRegistracija", "TextBox4_Leave", "btnUploadRegistration", "btnCloseRegistrationEdit", "registracija"})}
+        For Each r In registers
+            Dim field = CType(f.Controls.Find(r(0), True).Single(), TextBox)
+            For Each button In {r(2), r(3)}
+                field.Text = "Novi " & button.Substring(3, 5)
+                CallPrivate(f, r(1), field, EventArgs.Empty)
+                Assert.NotEqual(0, f.tcMain.SelectedIndex)
+                Assert.False(f.btnToMeasureTab.Enabled, r(0))
+                CType(f.Controls.Find(button, True).Single(), Button).PerformClick()
+                Assert.True(f.tcMain.SelectedIndex = 0, button)
+                Assert.True(f.btnToMeasureTab.Enabled And f.btnToPartnersTab.Enabled, button)
+            Next
+            Assert.Equal(r(4) & " 1", r(4) & " " & Sql($"SELECT COUNT(*) FROM libratool_settings.{r(4)}").Rows(0)(0))
+        Next
+    End Sub
+End Class
