@@ -215,18 +215,18 @@ Partial Public Class Form1
     End Sub
     Private Sub btnPrintDocument_Click(sender As Object, e As EventArgs) Handles btnPrintDocument.Click
 
-        Dim aflatoxinControl As Integer
-        Dim vlagaControl As Integer
-        Dim primesaControl As Integer
-        Dim hektolitarControl As Integer
-        Dim temperaturaControl As Integer
+        Dim aflatoxinControl As Double
+        Dim vlagaControl As Double
+        Dim primesaControl As Double
+        Dim hektolitarControl As Double
+        Dim temperaturaControl As Double
         Dim type As String = ""
 
-        Dim aflatoxinMinimum As Integer
-        Dim hektolitarMinimum As Integer
-        Dim primesaMinimum As Integer
-        Dim temperaturaMinimum As Integer
-        Dim vlagaMinimum As Integer
+        Dim aflatoxinMinimum As Double
+        Dim hektolitarMinimum As Double
+        Dim primesaMinimum As Double
+        Dim temperaturaMinimum As Double
+        Dim vlagaMinimum As Double
 
         Dim isEmpty As Boolean
         Dim isLager As Boolean = False

@@ -152,8 +152,7 @@ Partial Public Class Form1
             ShowBothPrintTabs()
 
             Me.RVVagarskaList.Enabled = True
-            ' The two branches send the same parameter set to the weighing slip, except
-            ' UkupnoBonifikacija, which is sent only for a non-empty weighing. They differ in the
+            ' The two branches send the same parameter set to the weighing slip. They differ in the
             ' measurement kilograms built above.
             If prazanMerenje = False Then
                 replacebrutto = (GlobalisParameterek.printBrutto)
@@ -225,6 +224,7 @@ Partial Public Class Form1
                 Me.RVVagarskaList.LocalReport.SetParameters(PrimesaMinusPercent)
                 Me.RVVagarskaList.LocalReport.SetParameters(PrimesaMinusKG)
                 Me.RVVagarskaList.LocalReport.SetParameters(UkupnoNetto)
+                Me.RVVagarskaList.LocalReport.SetParameters(UkupnoBonifikacija)
                 Me.RVVagarskaList.LocalReport.SetParameters(grad)
                 Me.RVVagarskaList.LocalReport.SetParameters(Primesa)
                 Me.RVVagarskaList.LocalReport.SetParameters(Vlaga)
