@@ -420,6 +420,10 @@ Partial Public Class Form1
             End If
             consumedImages += 1
         Next
+        ' The slots this weighing does not fill are emptied, so no earlier weighing's picture stays.
+        For i = consumedImages To 8
+            RVVagarskaPotvrda.LocalReport.SetParameters(New ReportParameter("image" & i, ""))
+        Next
 
     End Sub
 

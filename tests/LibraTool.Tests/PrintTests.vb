@@ -38,7 +38,7 @@ Public Class PrintTests
         Assert.Equal({"30000", "20000", "10000", "01.07.2025 08:00:00", "01.07.2025 09:30:00"},
                      {"Brutto", "Tara", "Netto", "PMerenje", "DMerenje"}.Select(Function(n) potvrda(n).Values(0)))
         Assert.Empty(potvrda("Napomena").Values)
-        Assert.Equal({True, True, False}, {"image1", "image2", "image3"}.Select(Function(n) potvrda(n).Values.Any()))
+        Assert.Equal({True, True, False}, {"image1", "image2", "image3"}.Select(Function(n) potvrda(n).Values.FirstOrDefault() <> ""))
         Assert.Equal(48, Image.FromStream(New MemoryStream(Convert.FromBase64String(potvrda("image2").Values(0)))).Width)
         Assert.Equal({"Senta", CStr(id), "PIB" & id, "JMBG" & id, "BG" & id, CStr(id), "10000", "01.07.2025"},
                      {"GradFirma", "SifraPartnera", "PIBPartnera", "JMBGPartnera", "BrojGazdinstvaParntera", "SifraArtikla",
@@ -64,9 +64,9 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub TheSlipOfAnEmptyFirstPassShowsItsOwnTotalsAfterAnotherSlip()
+    Public Sub AnEmptyFirstPassPrintedAfterAnotherSlipShowsItsOwnTotalsAndNoPicture()
         FreshDatabase()
-        Dim full = ClosedWeighing("kukuruz", False, 15.5, pictures:=0)
+        Dim full = ClosedWeighing("kukuruz", False, 15.5, pictures:=1)
         Dim empty = ClosedWeighing("kukuruz", True, 12, pictures:=0)
         Dim f = LogIn("0000", "1234")
         Print(f, full)
@@ -74,6 +74,7 @@ Public Class PrintTests
         Dim list = f.RVVagarskaList.LocalReport.GetParameters()
         Assert.Equal({"20000", "30000", "-100", "-100", "9900"},
                      {"PMerenjeKG", "DMerenjeKG", "PrimesaMinusKG", "UkupnoBonifikacija", "UkupnoNetto"}.Select(Function(n) list(n).Values(0)))
+        Assert.Equal("", f.RVVagarskaPotvrda.LocalReport.GetParameters()("image1").Values(0))
     End Sub
 
     ' 1x1 PNG stored as the company logo.
