@@ -195,8 +195,8 @@ Public Class CheckImages
 
             Dim camera_Name As String = cameraName
 
-            ' Only trailing whitespace is removed from the stored name.
-            camera_Name = camera_Name.TrimEnd
+            ' The entry's last character is the camera's ID; the rest is the capture URL.
+            camera_Name = camera_Name.Remove(camera_Name.Length - 1)
             Dim cameraTask As Task(Of Capture)
             Dim cameraCapture As Capture
 

@@ -24,7 +24,7 @@ Partial Public Class Form1
                     sqlCmd.Parameters.AddWithValue("id", ID)
                     Dim reader As MySqlDataReader = sqlCmd.ExecuteReader()
                     While (reader.Read())
-                        Tara = reader("brutto")
+                        Tara = If(reader("prazanmerenje"), reader("tara"), reader("brutto"))
                     End While
                 End Using
             Catch ex As Exception
@@ -34,9 +34,9 @@ Partial Public Class Form1
             ' Double.Parse throws on empty or non-numeric text, before anything is written.
             Dim newBrutto As Double = Double.Parse(Me.tbMeasureWeight.Text)
             Dim newTara As Double = 0
-            ' The stored "brutto" is the first weighing. A higher second reading means the truck
-            ' came in empty and left loaded, so the first reading is the tare. For example, first
-            ' 12000 and now 30000 gives netto 18000.
+            ' The first weighing is in brutto, or in tara for an empty truck. A higher second
+            ' reading means the truck came in empty and left loaded, so the first reading is the
+            ' tare. For example, first 12000 and now 30000 gives netto 18000.
             If newBrutto > Tara Then
                 isNormalMeasure = True
             End If

@@ -134,7 +134,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub tbNapomena_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub tbNapomena_KeyUp(sender As Object, e As KeyEventArgs) Handles tbNapomena.KeyUp
         If e.KeyCode = Keys.Enter Then
             btnSendWeightData.Focus()
         End If
@@ -142,6 +142,12 @@ Partial Public Class Form1
 
     Private Sub Timervaga2_Tick(sender As Object, e As EventArgs) Handles Timervaga2.Tick
 
+    End Sub
+
+    Private Async Sub TimerVaga_Tick(sender As Object, e As EventArgs) Handles TimerVaga.Tick
+        ' The scale logger writes each weight into logvaga; the newest one of the configured scale
+        ' is shown, or 0 when it wrote none in the last ten minutes.
+        tbMeasureWeight.Text = Await GlobalisParameterek.GetUltimaTezinaVageAsync(IDIzabranVaga)
     End Sub
 
     Private Sub adgProducts_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles adgProducts.CellFormatting
@@ -303,7 +309,7 @@ Partial Public Class Form1
         logOutSecond = 300
     End Sub
 
-    Private Sub ToAnalitika_Click(sender As Object, e As EventArgs)
+    Private Sub ToAnalitika_Click(sender As Object, e As EventArgs) Handles ToAnalitika.Click
         Using analitikaForm As New Analitika
             analitikaForm.ShowDialog()
         End Using
@@ -399,52 +405,52 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub exitButton_Click(sender As Object, e As EventArgs)
+    Private Sub exitButton_Click(sender As Object, e As EventArgs) Handles exitButton.Click
         ExitApplication()
     End Sub
 
-    Private Sub windowStateButton_Click(sender As Object, e As EventArgs)
+    Private Sub windowStateButton_Click(sender As Object, e As EventArgs) Handles windowStateButton.Click
         windowStateButton.Checked = Not windowStateButton.Checked
         ChangeWindowState(Me.Handle)
     End Sub
 
-    Private Sub Guna2ImageButton1_Click(sender As Object, e As EventArgs)
+    Private Sub Guna2ImageButton1_Click(sender As Object, e As EventArgs) Handles minimizeButton.Click
         MinimizeForm(Me.Handle)
     End Sub
 
-    Private Sub Guna2ImageButton1_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Guna2ImageButton1_MouseEnter(sender As Object, e As EventArgs) Handles minimizeButton.MouseEnter
         minimizeButton.BackColor = Color.FromArgb(70, 70, 70)
     End Sub
 
-    Private Sub minimizeButton_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub minimizeButton_MouseLeave(sender As Object, e As EventArgs) Handles minimizeButton.MouseLeave
         minimizeButton.BackColor = Color.Transparent
     End Sub
 
-    Private Sub windowStateButton_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub windowStateButton_MouseEnter(sender As Object, e As EventArgs) Handles windowStateButton.MouseEnter
         windowStateButton.BackColor = Color.FromArgb(70, 70, 70)
     End Sub
 
-    Private Sub windowStateButton_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub windowStateButton_MouseLeave(sender As Object, e As EventArgs) Handles windowStateButton.MouseLeave
         windowStateButton.BackColor = Color.Transparent
     End Sub
 
-    Private Sub exitButton_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub exitButton_MouseEnter(sender As Object, e As EventArgs) Handles exitButton.MouseEnter
         exitButton.BackColor = Color.FromArgb(70, 70, 70)
     End Sub
 
-    Private Sub exitButton_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub exitButton_MouseLeave(sender As Object, e As EventArgs) Handles exitButton.MouseLeave
         exitButton.BackColor = Color.Transparent
     End Sub
 
-    Private Sub Guna2ImageButton1_MouseEnter_1(sender As Object, e As EventArgs)
+    Private Sub Guna2ImageButton1_MouseEnter_1(sender As Object, e As EventArgs) Handles settingsButton.MouseEnter
         settingsButton.BackColor = Color.FromArgb(70, 70, 70)
     End Sub
 
-    Private Sub settingsButton_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub settingsButton_MouseLeave(sender As Object, e As EventArgs) Handles settingsButton.MouseLeave
         settingsButton.BackColor = Color.Transparent
     End Sub
 
-    Private Sub settingsButton_Click(sender As Object, e As EventArgs)
+    Private Sub settingsButton_Click(sender As Object, e As EventArgs) Handles settingsButton.Click
         OsnovniPodaci.ShowDialog()
     End Sub
 
@@ -452,7 +458,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Guna2Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Guna2Button2_Click(sender As Object, e As EventArgs) Handles Guna2Button2.Click
         EditMeasure.ShowDialog()
     End Sub
 

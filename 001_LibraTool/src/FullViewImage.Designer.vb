@@ -28,6 +28,7 @@ Partial Class FullViewImage
         Me.ImageBox1 = New Emgu.CV.UI.ImageBox()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.exitButton = New Guna.UI2.WinForms.Guna2ImageButton()
+        Me.Guna2Button1 = New Guna.UI2.WinForms.Guna2Button()
         Me.Panel1.SuspendLayout()
         CType(Me.ImageBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel2.SuspendLayout()
@@ -57,6 +58,7 @@ Partial Class FullViewImage
         'Panel2
         '
         Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(70, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(70, Byte), Integer))
+        Me.Panel2.Controls.Add(Me.Guna2Button1)
         Me.Panel2.Controls.Add(Me.exitButton)
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Location = New System.Drawing.Point(0, 0)
@@ -79,6 +81,23 @@ Partial Class FullViewImage
         Me.exitButton.PressedState.Parent = Me.exitButton
         Me.exitButton.Size = New System.Drawing.Size(30, 30)
         Me.exitButton.TabIndex = 20
+        '
+        'Guna2Button1
+        '
+        Me.Guna2Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Guna2Button1.BorderRadius = 5
+        Me.Guna2Button1.CheckedState.Parent = Me.Guna2Button1
+        Me.Guna2Button1.CustomImages.Parent = Me.Guna2Button1
+        Me.Guna2Button1.FillColor = System.Drawing.Color.Black
+        Me.Guna2Button1.Font = New System.Drawing.Font("Segoe UI Semibold", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Guna2Button1.ForeColor = System.Drawing.Color.White
+        Me.Guna2Button1.HoverState.Parent = Me.Guna2Button1
+        Me.Guna2Button1.Location = New System.Drawing.Point(1194, 6)
+        Me.Guna2Button1.Name = "Guna2Button1"
+        Me.Guna2Button1.ShadowDecoration.Parent = Me.Guna2Button1
+        Me.Guna2Button1.Size = New System.Drawing.Size(100, 30)
+        Me.Guna2Button1.TabIndex = 21
+        Me.Guna2Button1.Text = "Štampaj"
         '
         'FullViewImage
         '
@@ -103,4 +122,5 @@ Partial Class FullViewImage
     Friend WithEvents ImageBox1 As Emgu.CV.UI.ImageBox
     Friend WithEvents Panel2 As Panel
     Friend WithEvents exitButton As Guna.UI2.WinForms.Guna2ImageButton
+    Friend WithEvents Guna2Button1 As Guna.UI2.WinForms.Guna2Button
 End Class

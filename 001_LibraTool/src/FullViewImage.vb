@@ -9,7 +9,7 @@ Public Class FullViewImage
     Private Sub FullViewImage_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
-    Private Sub Guna2Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Guna2Button1_Click(sender As Object, e As EventArgs) Handles Guna2Button1.Click
         Dim printDocument As New PrintDocument
         Dim pageSetup As New PageSettings()
         pageSetup.Landscape = True

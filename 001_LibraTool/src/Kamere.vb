@@ -65,7 +65,7 @@ Module Kamere
 
 
 
-                My.Settings.CamerasArray.Add(camLink)
+                My.Settings.CamerasArray.Add(camLink & camID)
 
             Catch ex As Exception
 

@@ -73,7 +73,6 @@ Module TitleBar
         End If
 
 
-        isMaximized = False
 
     End Sub
     Public targetButton As Guna.UI2.WinForms.Guna2ImageButton
