@@ -58,7 +58,7 @@ Public Class GAC2100Reader
         End Try
     End Sub
 
-    Private Function ParseGAC2100(rawData As String) As NedvettsegEredmeny
+    Friend Shared Function ParseGAC2100(rawData As String) As NedvettsegEredmeny
         Dim eredmeny As New NedvettsegEredmeny()
         eredmeny.MeroEszkozTipus = "GAC 2100"
         eredmeny.NyersSzoveg = rawData

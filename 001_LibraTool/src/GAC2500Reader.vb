@@ -57,9 +57,9 @@ Public Class GAC2500Reader
 
     Private Function ParseGAC2500(rawData As String) As NedvettsegEredmeny
 
-        Dim eredmeny As New NedvettsegEredmeny()
+        ' The 2500's printout is read as the 2100's.
+        Dim eredmeny As NedvettsegEredmeny = GAC2100Reader.ParseGAC2100(rawData)
         eredmeny.MeroEszkozTipus = "GAC 2500"
-        eredmeny.NyersSzoveg = rawData
 
         Return eredmeny
     End Function
