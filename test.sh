@@ -30,7 +30,7 @@ for t in MonitoringVaga.Tests LibraTool.Tests; do
   [ -f "$dir/$t.dll" ] || continue
   # A throwaway HOME keeps the settings that the tests save (Mono's registry) away from the user's.
   out=$(cd "$dir" && HOME=$(mktemp -d) LD_PRELOAD="$root/stubs/serial/bin/modemlines.so" MONO_IOMAP=all \
-        timeout 1800 mono "$runner" "$t.dll" -parallel none -noappdomain 2>&1) || status=1
+        timeout 900 mono "$runner" "$t.dll" -parallel none -noappdomain -verbose 2>&1) || status=1
   echo "$out"
   line=$(echo "$out" | grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+' | tail -1)
   [ -n "$line" ] || { status=1; continue; }

@@ -8,7 +8,8 @@ Public Class StartTests
     <Fact>
     Public Sub TheUpdateCheckFindsNothingWithoutTheServerOrWithNoupdate()
         Using s As New SplashScreen
-            Assert.False(s.CheckForUpdateAsync().Result)
+            ' Run off the test thread, whose WinForms context would wait for this very thread.
+            Assert.False(Threading.Tasks.Task.Run(Function() s.CheckForUpdateAsync()).Result)
         End Using
     End Sub
 
