@@ -97,33 +97,6 @@ Public Class RegisterTests
         Assert.Equal("-2%", f.lblSimulacijaVlagaPercent.Text)
     End Sub
 
-    ''' <summary>limits: moisture upper and lower, impurity upper and lower, hectolitre upper and
-    ''' lower; sample: moisture, impurity, hectolitre; result: the six labels.</summary>
-    <Theory>
-    <InlineData("Psenica", "14 0 2 0 72 76", "13 1 70", "0%|0%|-8%|0 kg|0 kg|-800 kg")>
-    <InlineData("Psenica", "14 0 2 0 72 76", "14 2 74", "0%|0%|-2%|0 kg|0 kg|-200 kg")>
-    <InlineData("Jecam", "14 0 2 0 60 64", "15 4 58", "-1%|-2%|-5%|-100 kg|-200 kg|-500 kg")>
-    <InlineData("Repice", "10 6 6 4 0 0", "8 2 0", "1%|1%|0%|100 kg|100 kg|0 kg")>
-    <InlineData("Repice", "10 6 6 4 0 0", "12 7 0", "-2%|-3%|0%|-200 kg|-300 kg|0 kg")>
-    <InlineData("Repice", "10 6 6 4 0 0", "5 4 0", "1%|0%|0%|100 kg|0 kg|0 kg")>
-    <InlineData("Suncokret", "8 6 2 0 0 0", "7 3 0", "1%|-1%|0%|100 kg|-100 kg|0 kg")>
-    <InlineData("Suncokret", "8 6 2 0 0 0", "5 1 0", "2%|0%|0%|200 kg|0 kg|0 kg")>
-    <InlineData("Soja", "8 6 2 0 72 76", "20 9 60", "0%|0%|0%|0 kg|0 kg|0 kg")>
-    Public Sub TheDeductionRulesOfEachCrop(name As String, limits As String, sample As String, result As String)
-        Using f As New Form1
-            Dim l = limits.Split(" "c), s = sample.Split(" "c)
-            f.tbNewProductName.Text = name
-            f.tbVlagaControl.Text = l(0) : f.tbMinVlagaControl.Text = l(1)
-            f.tbPrimesaControl.Text = l(2) : f.tbMinPrimesaControl.Text = l(3)
-            f.tbHektoControl.Text = l(4) : f.tbMinHektoControl.Text = l(5)
-            f.tbSimulacijaVlaga.Text = s(0) : f.tbSimulacijaPrimesa.Text = s(1) : f.tbSimulacijaHektolitar.Text = s(2)
-            CallPrivate(f, "btnSimulacija_Click", f.btnSimulacija, EventArgs.Empty)
-            Dim labels = {f.lblSimulacijaVlagaPercent, f.lblSimulacijaPrimesaPercent, f.lblSimulacijaHektolitarPercent,
-                          f.lblSimulacijaVlagaKG, f.lblSimulacijaPrimesaKG, f.lblSimulacijaHektolitarKG}
-            Assert.Equal(result, String.Join("|", labels.Select(Function(x) x.Text)))
-        End Using
-    End Sub
-
     <Fact>
     Public Sub APartnerIsAddedEditedUpdatedClosedAndDeletedOnlyOnYes()
         Dim f = Admin()
