@@ -30,7 +30,7 @@ Public Class Form1
         txtPort.Text = GetSetting("MonitoringVaga", "Settings", "ServerPort", "")
 
         txtCOM.Text = GetSetting("MonitoringVaga", "Settings", "COM", "")
-        ComPort = txtCOM.Text
+        ComPort = COM
 
         Dim FoundComboBoxServer = CType(ComboBoxServer.Items.OfType(Of DictionaryEntry) _
     .FirstOrDefault(Function(entry As DictionaryEntry)

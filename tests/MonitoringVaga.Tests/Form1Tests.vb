@@ -59,6 +59,15 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub AFirstStartWithoutACOMSettingLoadsWithoutAPort()
+        Save("127.0.0.1", "3308", 1, "", 0)
+        Using f = Loaded()
+            Assert.Equal(3, f.ComboBoxServer.Items.Count)
+            Assert.False(f.SerialPort1.IsOpen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnUnreachableServerIsReported()
         Save("127.0.0.1", "3399", 1, "7", 1)
         Using d As New Dialogs(), f As New Form1
