@@ -208,25 +208,32 @@ Public Class RegisterTests
     End Sub
 
     ''' <summary>A new name left in a measure field opens its register locked to it (tbMLeave);
-    ''' saving or closing there returns to the measure tab and frees the navigation.</summary>
+    ''' saving or closing there returns to the measure tab and frees the navigation; closing drops
+    ''' the name, and a saved name is known afterwards.</summary>
     <Fact>
     Public Sub SavingOrClosingARegisterOpenedFromTheMeasureScreenReturnsThere()
         Dim f = Admin()
-        Dim registers = {({"tbMPartner", "TextBox2_Leave", "btnUploadPartner", "btnClosePartnerEdit", "partneri"}),
-                         ({"tbMProduct", "TextBox3_Leave", "btnUploadProduct", "btnCloseEdit", "artikli"}),
-                         ({"tbMVozac", "TextBox2_Leave_1", "btnUploadVozac", "btnCloseDriverEdit", "vozaci"}),
-                         ({"tbMRegistracija", "TextBox4_Leave", "btnUploadRegistration", "btnCloseRegistrationEdit", "registracija"})}
+        Dim registers = {({"tbMPartner", "TextBox2_Leave", "btnUploadPartner", "btnClosePartnerEdit", "partneri", "tbNewPartner"}),
+                         ({"tbMProduct", "TextBox3_Leave", "btnUploadProduct", "btnCloseEdit", "artikli", "tbNewProductName"}),
+                         ({"tbMVozac", "TextBox2_Leave_1", "btnUploadVozac", "btnCloseDriverEdit", "vozaci", "tbNewDriver"}),
+                         ({"tbMRegistracija", "TextBox4_Leave", "btnUploadRegistration", "btnCloseRegistrationEdit", "registracija", "tbNewRegistration"})}
         For Each r In registers
             Dim field = CType(f.Controls.Find(r(0), True).Single(), TextBox)
             For Each button In {r(2), r(3)}
                 field.Text = "Novi " & button.Substring(3, 5)
                 CallPrivate(f, r(1), field, EventArgs.Empty)
                 Assert.NotEqual(0, f.tcMain.SelectedIndex)
+                Assert.Equal(field.Text, f.Controls.Find(r(5), True).Single().Text)
                 Assert.False(f.btnToMeasureTab.Enabled, r(0))
                 CType(f.Controls.Find(button, True).Single(), Button).PerformClick()
                 Assert.True(f.tcMain.SelectedIndex = 0, button)
                 Assert.True(f.btnToMeasureTab.Enabled And f.btnToPartnersTab.Enabled, button)
             Next
+            Assert.Equal("", field.Text)
+            ' The saved name is now known and no longer opens the register.
+            field.Text = "Novi Uploa"
+            CallPrivate(f, r(1), field, EventArgs.Empty)
+            Assert.True(f.tcMain.SelectedIndex = 0, r(0))
             Assert.Equal(r(4) & " 1", r(4) & " " & Sql($"SELECT COUNT(*) FROM libratool_settings.{r(4)}").Rows(0)(0))
         Next
     End Sub

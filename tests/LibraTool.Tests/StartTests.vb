@@ -6,7 +6,7 @@ Imports LibraTool
 Public Class StartTests
 
     <Fact>
-    Public Sub TheUpdateCheckFindsNothingWithoutTheServerOrWithNoupdate()
+    Public Sub TheUpdateCheckFindsNothingWithoutTheServer()
         Using s As New SplashScreen
             ' Run off the test thread, whose WinForms context would wait for this very thread.
             Assert.False(Threading.Tasks.Task.Run(Function() s.CheckForUpdateAsync()).Result)

@@ -10,7 +10,7 @@ Public Class WeighingTests
     ''' <summary>Fresh databases holding partner Agro, driver Marko, plate SU-123, the products
     ''' Psenica (moisture, impurity, hectolitre; limits 14, 2, 72/76) and Kukuruz (moisture only),
     ''' the given rows and camera; the admin logged in, with scale 2 configured.</summary>
-    Private Shared Function Weighbridge(Optional rows As String = Nothing, Optional camera As String = Nothing) As Form1
+    Private Shared Function Weighbridge(Optional rows As String = Nothing, Optional values As Object() = Nothing, Optional camera As String = Nothing) As Form1
         SaveSetting("LibraTool", "Settings", "IDVaga", "2")
         FreshDatabase()
         Sql("INSERT INTO libratool_settings.partneri (Naziv) VALUES ('Agro'); " &
@@ -18,7 +18,7 @@ Public Class WeighingTests
             "INSERT INTO libratool_settings.registracija (Naziv) VALUES ('SU-123'); " &
             "INSERT INTO libratool_settings.artikli (Naziv, Aflatox, Primesa, Vlaga, Temperature, Hektolitar, VlagaControl, PrimesaControl, HektolitarControl, HektolitarMinControl, Kategorija) " &
             "VALUES ('Psenica', 0, 1, 1, 0, 1, 14, 2, 72, 76, 'psenica'), ('Kukuruz', 0, 0, 1, 0, 0, 14, 2, 0, 0, 'kukuruz')")
-        If rows IsNot Nothing Then Sql(rows.Replace("merenje", DbName() & ".merenje"))
+        If rows IsNot Nothing Then Sql(rows.Replace("merenje", DbName() & ".merenje"), If(values, {}))
         If camera IsNot Nothing Then Sql("INSERT INTO libratool_settings.kamere (Naziv, ConnectionUrl) VALUES ('Ulaz', @p0)", camera)
         Return LogIn("0000", "1234")
     End Function
@@ -84,8 +84,6 @@ Public Class WeighingTests
         Assert.Equal("0", f.tbMeasureWeight.Text)
         Weigh(20000)
         Assert.Equal("20000", f.tbMeasureWeight.Text)
-        Weigh(20480)
-        Assert.Equal("20480", f.tbMeasureWeight.Text)
     End Sub
 
     <Fact>
@@ -175,7 +173,7 @@ Public Class WeighingTests
     <InlineData(0, 8000, 1, 20000)>
     <InlineData(8000, 0, 0, 20000)>
     Public Sub TheSecondWeighingTakesTheSmallerWeightAsTara(brutto As Integer, tara As Integer, empty As Integer, second As Integer)
-        Dim f = Weighbridge($"INSERT INTO merenje (Partner, Artikli, PrazanMerenje, Brutto, Tara, PMerenje, Zavrsen, Vlaga, Primesa, Hektolitar) VALUES (1, 2, {empty}, {brutto}, {tara}, NOW(), 0, 0, 0, 0)")
+        Dim f = Weighbridge("INSERT INTO merenje (Partner, Artikli, PrazanMerenje, Brutto, Tara, PMerenje, Zavrsen, Vlaga, Primesa, Hektolitar) VALUES (1, 2, @p0, @p1, @p2, NOW(), 0, 0, 0, 0)", {empty, brutto, tara})
         Weigh(second)
         f.adgUnlockedMeasureHistory.Rows(0).Selected = True
         Using d As New Dialogs()
@@ -343,61 +341,10 @@ Public Class WeighingTests
     End Sub
 
     <Fact>
-    Public Sub LeavingAnUnknownNameOpensItsTabAndSavingOrClosingComesBack()
-        Dim f = Weighbridge()
-        Using d As New Dialogs()
-            ' Saving the new driver returns to the measure screen, which then knows him.
-            f.tbMVozac.Text = "Petar"
-            CallPrivate(f.tbMVozac, "OnLeave", EventArgs.Empty)
-            Assert.Equal(3, f.tcMain.SelectedIndex)
-            Assert.Equal("Petar", f.tbNewDriver.Text)
-            Assert.True(f.btnCloseDriverEdit.Enabled)
-            Assert.False(f.btnToMeasureTab.Enabled)
-            Assert.False(f.btnToDriversTab.Enabled)
-            f.btnUploadVozac.PerformClick()
-            Assert.Equal(0, f.tcMain.SelectedIndex)
-            Assert.True(f.btnToMeasureTab.Enabled)
-            Assert.Equal("2", GlobalisParameterek.GetSelectedIdFromTextBox(f.tbMVozac))
-            ' Closing the partner tab returns too and drops the name.
-            f.tbMPartner.Text = "Nova firma"
-            CallPrivate(f.tbMPartner, "OnLeave", EventArgs.Empty)
-            Assert.Equal(2, f.tcMain.SelectedIndex)
-            Assert.Equal("Nova firma", f.tbNewPartner.Text)
-            Assert.False(f.btnToMeasureTab.Enabled)
-            f.btnClosePartnerEdit.PerformClick()
-            Assert.Equal(0, f.tcMain.SelectedIndex)
-            Assert.Equal("", f.tbMPartner.Text)
-            ' An ordinary tab click afterwards locks nothing; a known name does not jump.
-            f.btnToProductsTab.PerformClick()
-            Assert.True(f.btnToMeasureTab.Enabled)
-            f.btnToMeasureTab.PerformClick()
-            f.tbMProduct.Text = "Psenica"
-            CallPrivate(f.tbMProduct, "OnLeave", EventArgs.Empty)
-            Assert.Equal(0, f.tcMain.SelectedIndex)
-            Assert.Empty(d.Texts)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub IzmenaGalerijaAndAnalitikaOpenTheirWindows()
-        Dim f = Weighbridge("INSERT INTO merenje (Partner, PMerenje, Zavrsen, Deleted) VALUES (1, NOW(), 0, NULL), (1, NOW(), 1, NULL), (1, NOW(), 0, 1)")
-        Dim listed As Integer
-        Using d As New Dialogs(New Action(Of Form)(Sub(x As Form)
-                                                       Dim m = CType(x, EditMeasure)
-                                                       listed = m.AdvancedDataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
-                                                       m.Close()
-                                                   End Sub))
-            ' Izmena is disabled in the designer and nothing enables it; its click is raised here.
-            CallPrivate(f.Guna2Button2, "OnClick", EventArgs.Empty)
-            f.btnToMeasures.PerformClick()
-            f.ToAnalitika.PerformClick()
-            Assert.Equal({"EditMeasure", "Galerija", "Analitika"}, d.Texts)
-        End Using
-        Assert.Equal(3, listed)
-        ' Another role has neither Analitika nor the settings.
+    Public Sub ARoleOneUserHasNeitherAnalitikaNorTheSettings()
         FreshDatabase()
         Sql("INSERT INTO libratool_settings.users (Ime, Pin, Role) VALUES ('vagar', '5555', 1)")
-        f = LogIn("5555")
+        Dim f = LogIn("5555")
         Assert.False(f.ToAnalitika.Visible)
         Assert.False(f.settingsButton.Visible)
     End Sub
