@@ -54,13 +54,20 @@ Public Class WeighingTests
         Return png
     End Function
 
-    ''' <summary>Runs the action on the form of type T once it is shown. For a dialog opened from
-    ''' a Dialogs answer: the Dialogs timer does not tick while its answer runs.</summary>
+    ''' <summary>Runs the action on the form of type T once it is shown and nothing is open over
+    ''' it; a message box over it (Mono's "No printers are installed." over the print preview)
+    ''' gets OK first. For a dialog opened from a Dialogs answer: the Dialogs timer does not tick
+    ''' while its answer runs.</summary>
     Private Shared Function Answer(Of T As Form)(action As Action(Of T)) As Timer
         Dim poll As New Timer With {.Interval = 50}
         AddHandler poll.Tick, Sub()
                                   Dim shown = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
                                   If shown Is Nothing Then Return
+                                  Dim top = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible)
+                                  If top IsNot shown Then
+                                      top.DialogResult = DialogResult.OK
+                                      Return
+                                  End If
                                   poll.Stop()
                                   action(shown)
                               End Sub
