@@ -220,20 +220,20 @@ Public Class Form1
                                 End Using
 
                                 If suly <> ValueT Then
-                                    Dim con2 As New MySqlConnection(GetConnectionString("", IDServer))
-                                    con2.Open()
-                                    Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
-                                    Dim cmd As New MySqlCommand(query, con2)
-                                    cmd.Parameters.AddWithValue("@Vreme", Now())
-                                    cmd.Parameters.AddWithValue("@Tezina", suly)
-                                    cmd.Parameters.AddWithValue("@TipVaga", My.Settings.TipVaga)
-                                    cmd.Parameters.AddWithValue("@Status", Status)
-                                    cmd.ExecuteNonQuery()
-                                    con2.Close()
+                                    Using con2 As New MySqlConnection(GetConnectionString("", IDServer))
+                                        con2.Open()
+                                        Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
+                                        Dim cmd As New MySqlCommand(query, con2)
+                                        cmd.Parameters.AddWithValue("@Vreme", Now())
+                                        cmd.Parameters.AddWithValue("@Tezina", suly)
+                                        cmd.Parameters.AddWithValue("@TipVaga", My.Settings.TipVaga)
+                                        cmd.Parameters.AddWithValue("@Status", Status)
+                                        cmd.ExecuteNonQuery()
+                                    End Using
                                     Call LoadData()
                                 End If
                             Catch ex As Exception
-
+                                MsgBox(ex.Message)
                             End Try
                             Exit For
                         End If
@@ -457,11 +457,11 @@ Public Class Form1
                 If rawData(j) = 10 AndAlso rawData(j - 1) = 13 Then
                     If rawData(j - 14) = 2 Then
 
-                        Dim c0 = rawData(j - 7).ToString()
-                        Dim c1 = rawData(j - 6).ToString()
-                        Dim c2 = rawData(j - 5).ToString()
-                        Dim c3 = rawData(j - 4).ToString()
-                        Dim c4 = rawData(j - 3).ToString()
+                        Dim c0 = ChrW(rawData(j - 7))
+                        Dim c1 = ChrW(rawData(j - 6))
+                        Dim c2 = ChrW(rawData(j - 5))
+                        Dim c3 = ChrW(rawData(j - 4))
+                        Dim c4 = ChrW(rawData(j - 3))
 
                         Dim formattedData = $"{c0}{c1}.{c2}{c3}{c4}"
                         suly = Val(formattedData)
@@ -570,7 +570,12 @@ Public Class Form1
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         Dim PassVagl As String = InputBox("Upisi kod:", "Security", "")
         If PassVagl = "2026" Then
-            If ComboBoxVaga.Text = "" Then
+            If ComboBoxServer.SelectedItem Is Nothing Then
+                MsgBox("Nije odabran server!", vbCritical)
+                Exit Sub
+            End If
+
+            If ComboBoxVaga.SelectedItem Is Nothing Then
                 MsgBox("Nije odabrana vaga!", vbCritical)
                 Exit Sub
             End If
@@ -621,16 +626,16 @@ Public Class Form1
                     If TomegKulonbseg <> ElozoSuly Then
                         ElozoSuly = TomegKulonbseg
 
-                        Dim insertconn As New MySqlConnection(GetConnectionString("", IDServer))
-                        insertconn.Open()
-                        Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
-                        Dim cmd As New MySqlCommand(query, insertconn)
-                        cmd.Parameters.AddWithValue("@Vreme", Now())
-                        cmd.Parameters.AddWithValue("@Tezina", TomegKulonbseg)
-                        cmd.Parameters.AddWithValue("@TipVaga", IDVaga)
-                        cmd.Parameters.AddWithValue("@Status", 0)
-                        cmd.ExecuteNonQuery()
-                        insertconn.Close()
+                        Using insertconn As New MySqlConnection(GetConnectionString("", IDServer))
+                            insertconn.Open()
+                            Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
+                            Dim cmd As New MySqlCommand(query, insertconn)
+                            cmd.Parameters.AddWithValue("@Vreme", Now())
+                            cmd.Parameters.AddWithValue("@Tezina", TomegKulonbseg)
+                            cmd.Parameters.AddWithValue("@TipVaga", IDVaga)
+                            cmd.Parameters.AddWithValue("@Status", 0)
+                            cmd.ExecuteNonQuery()
+                        End Using
                         Call LoadData()
                     End If
                 Catch ex As Exception
@@ -646,6 +651,9 @@ Public Class Form1
         Try
             If Komunikacija = 2 Then
                 If SerialPort1.BytesToRead < 50 Then Exit Sub
+            Else
+                ' TimerVaga_Tick reads every other protocol from the port.
+                Exit Sub
             End If
 
             Dim Len As Integer = SerialPort1.BytesToRead
@@ -666,17 +674,22 @@ Public Class Form1
 
                                    End If
 
-                                   Dim insertconn As New MySqlConnection(GetConnectionString("", IDServer))
-                                   insertconn.Open()
-                                   Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
-                                   Dim cmd As New MySqlCommand(query, insertconn)
-                                   cmd.Parameters.AddWithValue("@Vreme", Now())
-                                   cmd.Parameters.AddWithValue("@Tezina", TomegKulonbseg)
-                                   cmd.Parameters.AddWithValue("@TipVaga", IDVaga)
-                                   cmd.Parameters.AddWithValue("@Status", 0)
-                                   cmd.ExecuteNonQuery()
-                                   insertconn.Close()
-                                   Call LoadData()
+                                   ' This runs on the UI thread, outside the handler's Try.
+                                   Try
+                                       Using insertconn As New MySqlConnection(GetConnectionString("", IDServer))
+                                           insertconn.Open()
+                                           Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
+                                           Dim cmd As New MySqlCommand(query, insertconn)
+                                           cmd.Parameters.AddWithValue("@Vreme", Now())
+                                           cmd.Parameters.AddWithValue("@Tezina", TomegKulonbseg)
+                                           cmd.Parameters.AddWithValue("@TipVaga", IDVaga)
+                                           cmd.Parameters.AddWithValue("@Status", 0)
+                                           cmd.ExecuteNonQuery()
+                                       End Using
+                                       Call LoadData()
+                                   Catch ex As Exception
+                                       MsgBox(ex.Message)
+                                   End Try
                                End If
 
                            End Sub)
@@ -698,6 +711,10 @@ Public Class Form1
     End Sub
 
     Private Sub cmdTraziVaga_Click(sender As Object, e As EventArgs) Handles cmdTraziVaga.Click
+        If ComboBoxServer.SelectedItem Is Nothing Then
+            MsgBox("Nije odabran server!", vbCritical)
+            Exit Sub
+        End If
         Dim FoundServer As Integer = ComboBoxServer.SelectedItem.value
         Dim ConnectionString As String = ""
 
@@ -713,6 +730,10 @@ Public Class Form1
                     Exit Sub
                 End Try
             End Using
+        ElseIf FoundServer = 2 Then
+            DB_HOST = txtServerAdresa.Text
+            DB_PORT = txtPort.Text
+            ConnectionString = GetConnectionString("smosnovnipodaci", FoundServer)
         End If
 
         Try
@@ -733,6 +754,7 @@ Public Class Form1
                 End While
             End Using
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

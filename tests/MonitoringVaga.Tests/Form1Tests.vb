@@ -94,13 +94,38 @@ Public Class Form1Tests
             port.Send("ST,GS,+ 12340.00kg" & vbCrLf)
             CallPrivate(f, "TimerVaga_Tick", f, EventArgs.Empty)
             Assert.Equal(Format(12340.0, "### ##0.00") & " kg ", f.LabelTezina.Text)
+            ' A data-received event leaves the bytes of this protocol to the timer.
             port.Send("ST,GS,+ 12340.00kg" & vbCrLf)
+            CallPrivate(f, "SerialPort1_DataReceived", f.SerialPort1, Nothing)
+            Assert.True(f.SerialPort1.BytesToRead > 0)
             CallPrivate(f, "TimerVaga_Tick", f, EventArgs.Empty)
             Dim log = Sql($"SELECT Tezina, TipVaga FROM {Db}.LogVaga")
             Assert.Equal(1, log.Rows.Count)
             Assert.Equal(12340.0, log.Rows(0)(0))
             Assert.Equal(1, log.Rows(0)(1))
             Assert.Equal(1, f.DataGridView1.Rows.Count)
+            f.SerialPort1.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Mono never raises DataReceived, so the test calls it as the port would.</summary>
+    <Fact>
+    Public Sub TheProtocol2ReaderLogsTheWeightAndReportsAnUnreachableDatabase()
+        Sql($"INSERT INTO {Db}.mernihuredjaji VALUES (4, 'Vaga D', 2)")
+        Save("127.0.0.1", "3308", 1, "7", 4)
+        Using port As New ScalePort(7), f = Loaded(), d As New Dialogs()
+            Dim window = f.Handle ' for BeginInvoke
+            port.Send(New String("x"c, 50) & vbCr & "  012345")
+            CallPrivate(f, "SerialPort1_DataReceived", f.SerialPort1, Nothing)
+            Pump(200)
+            Assert.Equal(Format(12.345, "### ##0.00") & " kg RAW", f.LabelTezina.Text)
+            Assert.Equal(12.345, Sql($"SELECT Tezina FROM {Db}.LogVaga").Rows(0)(0))
+            DB_PORT = "3399"
+            port.Send(New String("x"c, 50) & vbCr & "  023456")
+            CallPrivate(f, "SerialPort1_DataReceived", f.SerialPort1, Nothing)
+            Pump(200)
+            Assert.Equal({"Unable to connect to any of the specified MySQL hosts."}, d.Texts)
+            Assert.Equal(1, Sql($"SELECT COUNT(*) FROM {Db}.LogVaga").Rows(0)(0))
             f.SerialPort1.Close()
         End Using
     End Sub
@@ -134,7 +159,7 @@ Public Class Form1Tests
     <InlineData(4, ChrW(2) & "000000-00123400" & vbCr, -1234.0)>
     <InlineData(6, "WN1234.50kg" & vbCrLf, 1234.5)>
     <InlineData(8, "US,GS,  1234.5kg" & vbCrLf, 1234.5)>
-    <InlineData(9, ChrW(2) & "ABCDEF" & ChrW(1) & ChrW(2) & ChrW(3) & ChrW(4) & ChrW(5) & "k" & vbCrLf, 12.345)>
+    <InlineData(9, ChrW(2) & "ABCDEF12345k" & vbCrLf, 12.345)>
     <InlineData(10, "{ 1234.5 kg}" & vbCrLf, 1234.5)>
     <InlineData(11, "T -250 kg" & vbCrLf, -250.0)>
     <InlineData(12, "G  640.5@" & vbCrLf, 640.5)>
@@ -159,15 +184,20 @@ Public Class Form1Tests
     <Fact>
     Public Sub SearchingAServerListsItsScales()
         Save("", "", 0, "7", 0)
+        Sql("INSERT INTO smosnovnipodaci.mernihuredjaji VALUES (5, 'Vaga SM', 3)")
         Using d As New Dialogs(), f = Loaded()
+            CallPrivate(f, "cmdTraziVaga_Click", f, EventArgs.Empty)
             f.ComboBoxServer.SelectedIndex = 0
             f.txtServerAdresa.Text = "127.0.0.1"
             f.txtPort.Text = "3399"
             CallPrivate(f, "cmdTraziVaga_Click", f, EventArgs.Empty)
-            Assert.Equal({"Ne mogu da povezem sa serverom!"}, d.Texts)
+            Assert.Equal({"Nije odabran server!", "Ne mogu da povezem sa serverom!"}, d.Texts)
             f.txtPort.Text = "3308"
             CallPrivate(f, "cmdTraziVaga_Click", f, EventArgs.Empty)
             Assert.Equal({"Vaga A", "Vaga B", "Vaga C"}, f.ComboBoxVaga.Items.Cast(Of DictionaryEntry).Select(Function(x) x.Key))
+            f.ComboBoxServer.SelectedIndex = 1
+            CallPrivate(f, "cmdTraziVaga_Click", f, EventArgs.Empty)
+            Assert.Equal("Vaga SM", f.ComboBoxVaga.Items.Cast(Of DictionaryEntry).Last().Key)
         End Using
     End Sub
 
@@ -175,17 +205,19 @@ Public Class Form1Tests
     Public Sub SavingAsksTheCodeAScaleAndAPort()
         Save("", "", 0, "7", 0)
         Using f = Loaded()
-            f.ComboBoxServer.SelectedIndex = 0
             f.txtServerAdresa.Text = "127.0.0.1"
             f.txtPort.Text = "3308"
-            CallPrivate(f, "cmdTraziVaga_Click", f, EventArgs.Empty)
-            Using d As New Dialogs("1111", Nothing, "2026", Nothing, "2026")
+            f.ComboBoxVaga.Text = "Vaga X"
+            Using d As New Dialogs("2026", Nothing, "1111", Nothing, "2026", Nothing, "2026")
+                CallPrivate(f, "cmdSave_Click", f, EventArgs.Empty)
+                f.ComboBoxServer.SelectedIndex = 0
+                CallPrivate(f, "cmdTraziVaga_Click", f, EventArgs.Empty)
                 CallPrivate(f, "cmdSave_Click", f, EventArgs.Empty)
                 CallPrivate(f, "cmdSave_Click", f, EventArgs.Empty)
                 f.ComboBoxVaga.SelectedIndex = 1
                 f.txtCOM.Text = ""
                 CallPrivate(f, "cmdSave_Click", f, EventArgs.Empty)
-                Assert.Equal({"Security", "Hibás kód!", "Security", "Nije odabrana vaga!", "Security", "Nije unet COM port!"}, d.Texts)
+                Assert.Equal({"Security", "Nije odabran server!", "Security", "Hibás kód!", "Security", "Nije odabrana vaga!", "Security", "Nije unet COM port!"}, d.Texts)
             End Using
             f.txtCOM.Text = "4"
             Using d As New Dialogs("2026")
