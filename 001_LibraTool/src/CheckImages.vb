@@ -61,6 +61,8 @@ Public Class CheckImages
             btnSendMerenje.Visible = True
 
             Guna2Button2.Visible = True
+            Guna2Button1.Visible = True
+            Guna2Button1.Enabled = True
 
         End If
     End Sub
@@ -173,7 +175,8 @@ Public Class CheckImages
 
     ''' <summary>
     ''' Callers get control back at the first Await, before any camera has opened. Images and
-    ''' progress fill in later on the UI thread.
+    ''' progress fill in later on the UI thread, while the form is shown; a camera that opens after
+    ''' it closed is released at once.
     ''' </summary>
     Public Async Sub getImages()
 
@@ -214,6 +217,10 @@ Public Class CheckImages
 
                     ' Camera capture completed successfully
                     cameraCapture = cameraTask.Result
+                    If Not Visible Then
+                        cameraCapture.Dispose()
+                        Exit Sub
+                    End If
 
                     ' The capture is added before QueryFrame, so it is still released later even
                     ' if reading the frame throws.
@@ -248,6 +255,9 @@ Public Class CheckImages
                             ImageBox4.Image = grayImage
                     End Select
 
+                Else
+                    ' A camera that opens after the timeout is released when it does.
+                    cameraTask.ContinueWith(Sub(t) t.Result.Dispose())
                 End If
 
 

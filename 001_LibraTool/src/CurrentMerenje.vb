@@ -36,7 +36,7 @@ Public Class CurrentMerenje
                             "WHERE merenje.id = @id"
         connDB.Open()
 
-        ' Errors while querying or reading are swallowed, so labels keep their previous text. A
+        ' An error while querying or reading is shown, and the labels keep their previous text. A
         ' failed Open above is not caught.
         Try
             Using sqlCM As New MySqlCommand(queryStringselect, connDB)
@@ -49,19 +49,21 @@ Public Class CurrentMerenje
                 ' With no matching row the placeholder texts stay. With several rows, the last one
                 ' wins.
                 While sqlReader.Read()
-                    ' Read the data from the SELECT statement
-                    Partner.Text = sqlReader("partner")
+                    ' Read the data from the SELECT statement. A missing partner, driver, article,
+                    ' operator or plate comes back NULL and shows as empty text.
+                    Partner.Text = sqlReader("partner").ToString()
                     KG.Text = sqlReader("brutto")
-                    Driver.Text = sqlReader("vozac")
-                    Roba.Text = sqlReader("roba")
+                    Driver.Text = sqlReader("vozac").ToString()
+                    Roba.Text = sqlReader("roba").ToString()
                     TipMerenje.Text = sqlReader("tipmerenje")
                     Vreme.Text = sqlReader("pmerenje")
-                    Operater.Text = sqlReader("operator")
-                    Registracija.Text = sqlReader("registracija")
+                    Operater.Text = sqlReader("operator").ToString()
+                    Registracija.Text = sqlReader("registracija").ToString()
 
                 End While
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 

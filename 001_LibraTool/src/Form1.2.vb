@@ -130,10 +130,10 @@ Partial Public Class Form1
         RVVagarskaList.RefreshReport()
         RVVagarskaPotvrda.RefreshReport()
 
-        ' These lookups rely on the grids having been bound above to results that contain an ID
-        ' column.
-        adgLockedMeasureHistory.Columns("ID").Width = 45
-        adgUnlockedMeasureHistory.Columns("ID").Width = 45
+        ' These lookups need the grids bound above to results that contain an ID column; a grid
+        ' left unbound by a failed fetch is skipped.
+        If GlobalisParameterek.zavrsenMerenjeFromDB IsNot Nothing Then adgLockedMeasureHistory.Columns("ID").Width = 45
+        If GlobalisParameterek.merenjeFromDB IsNot Nothing Then adgUnlockedMeasureHistory.Columns("ID").Width = 45
 
         ' The autocomplete sources come from the lists fetched above, so these calls must follow
         ' the fetches.
@@ -287,21 +287,21 @@ Partial Public Class Form1
         End If
 
 
-        ' Only enabled quality fields are required. A value of zero or below counts as not filled
-        ' in.
-        If tbAflatox.Enabled And tbAflatox.Text <= 0 Then
+        ' Only enabled quality fields are required. A value of zero or below, or text that is no
+        ' number, counts as not filled in.
+        If tbAflatox.Enabled AndAlso GlobalisParameterek.ConvertToDouble(tbAflatox.Text) <= 0 Then
             itemsNull = True
         End If
 
-        If tbVlaga.Enabled And tbVlaga.Text <= 0 Then
+        If tbVlaga.Enabled AndAlso GlobalisParameterek.ConvertToDouble(tbVlaga.Text) <= 0 Then
             itemsNull = True
         End If
 
-        If tbPrimesa.Enabled And tbPrimesa.Text <= 0 Then
+        If tbPrimesa.Enabled AndAlso GlobalisParameterek.ConvertToDouble(tbPrimesa.Text) <= 0 Then
             itemsNull = True
         End If
 
-        If tbHektolitar.Enabled And tbHektolitar.Text <= 0 Then
+        If tbHektolitar.Enabled AndAlso GlobalisParameterek.ConvertToDouble(tbHektolitar.Text) <= 0 Then
             itemsNull = True
         End If
 

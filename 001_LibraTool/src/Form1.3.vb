@@ -28,7 +28,10 @@ Partial Public Class Form1
                     End While
                 End Using
             Catch ex As Exception
-
+                ' Without the first weighing the row is not closed.
+                MsgBox(ex.Message)
+                conn.Close()
+                Exit Function
             End Try
             conn.Close()
             ' Double.Parse throws on empty or non-numeric text, before anything is written.
@@ -74,7 +77,10 @@ Partial Public Class Form1
                     End Using
                 End If
             Catch ex As Exception
-
+                ' A row that could not be closed gets no images and no deductions.
+                MsgBox(ex.Message)
+                conn.Close()
+                Exit Function
             End Try
             conn.Close()
             ' Images are stored only after the row is closed, and before the deductions, which
@@ -90,10 +96,11 @@ Partial Public Class Form1
                     ' If no row matches the id, every value stays Nothing and the deduction block
                     ' below is skipped.
                     While reader.Read
-                        vlaga = reader("vlaga")
-                        hektolitar = reader("hektolitar")
-                        primesa = reader("primesa")
-                        aflatox = reader("aflatox")
+                        ' A quality value that was never measured is NULL and counts as 0.
+                        vlaga = If(IsDBNull(reader("vlaga")), 0, reader("vlaga"))
+                        hektolitar = If(IsDBNull(reader("hektolitar")), 0, reader("hektolitar"))
+                        primesa = If(IsDBNull(reader("primesa")), 0, reader("primesa"))
+                        aflatox = If(IsDBNull(reader("aflatox")), 0, reader("aflatox"))
                         kategorija = reader("kategorija")
                         vlagacontrol = reader("vlagacontrol")
                         primesacontrol = reader("primesacontrol")
@@ -143,8 +150,8 @@ Partial Public Class Form1
 
     Public Sub btnSendWeightData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSendWeightData.Click
         If rbOtkup.Checked = True Or rbProdaja.Checked = True Or rbLager.Checked = True Or rbKupovina.Checked = True Or rbUsluzno.Checked = True Then
-            ' Integer.Parse throws if the scale text is empty or not a whole number.
-            If Integer.Parse(Me.tbMeasureWeight.Text) > 0 Then
+            ' Empty or non-numeric scale text counts as zero.
+            If GlobalisParameterek.ConvertToDouble(Me.tbMeasureWeight.Text) > 0 Then
 
                 currentWeight = Me.tbMeasureWeight.Text
                 Dim hasEmptyvalue As Boolean = False
@@ -214,7 +221,7 @@ Partial Public Class Form1
     Private Sub btnSetMeasureLock_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetMeasureLock.Click
         ' Second weighing of the selected open measurement. With cameras, CheckImages completes it
         ' in lock mode. Without cameras, UpdateMerenjeForm does it directly.
-        If Integer.Parse(Me.tbMeasureWeight.Text) > 0 Then
+        If GlobalisParameterek.ConvertToDouble(Me.tbMeasureWeight.Text) > 0 Then
             lockMerenje = True
             viewImages = False
             CheckImages.btnLockMerenje.Enabled = True
@@ -279,7 +286,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Always returns 0, including when the port cannot be opened. The real weight arrives later
-    ''' through Timervaga2 and Vaga2.
+    ''' through Timervaga2 and Vaga2, which starts Timer1 again.
     ''' </summary>
     Public Function PreuzmiTezinaOdVage(TipVaga As Integer, comport As Integer) As Double
         'UCITAVANJE TEZINE SA SERIJSKOG PORTA
@@ -294,6 +301,8 @@ Partial Public Class Form1
         Try
             SerialPort1.Open()
         Catch ex As Exception
+            ' No Vaga2 follows, so Timer1 is started again here.
+            Timer1.Start()
             Return 0
         End Try
 
@@ -460,12 +469,12 @@ Partial Public Class Form1
             Return
         End If
         adgUnlockedMeasureHistory.ClearSelection()
-        ' selectedMerenjeToPrint is set from the locked row before the count check.
-        selectedMerenjeToPrint = Me.adgLockedMeasureHistory.SelectedRows(0).Cells("ID").Value.ToString
+        ' selectedMerenjeToPrint is set from the selected locked row, when there is one.
         If Me.adgLockedMeasureHistory.SelectedRows.Count = 0 Then
             btnPrintDocument.Enabled = False
             Return
         Else
+            selectedMerenjeToPrint = Me.adgLockedMeasureHistory.SelectedRows(0).Cells("ID").Value.ToString
             btnPrintDocument.Enabled = True
         End If
     End Sub

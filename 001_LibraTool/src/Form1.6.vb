@@ -166,8 +166,8 @@ Partial Public Class Form1
                     Do While reader.Read
                         ' The column text is converted to Boolean, so "True" or "1" enables the
                         ' check and "False" or "0" disables it. Empty text from a NULL column, or
-                        ' any other text, throws. That jumps to the Catch and leaves the remaining
-                        ' flags at their previous values.
+                        ' any other text, throws. That jumps to the Catch, which turns every flag
+                        ' off rather than leave another product's flags.
                         If reader("Aflatox").ToString() Then
                             isAflatoxin = True
                         Else
@@ -197,7 +197,11 @@ Partial Public Class Form1
                 End Using
             End Using
         Catch ex As Exception
-
+            isAflatoxin = False
+            isPrimesa = False
+            isVlaga = False
+            isTemperature = False
+            isHektolitar = False
         End Try
 
         tbAflatox.Enabled = isAflatoxin
@@ -314,12 +318,13 @@ Partial Public Class Form1
                         printDrugoMerenjeD = reader("drugomerenje").ToString()
                         printDrugoMerenjeT = reader("netto").ToString()
 
-                        printPrimesa = reader("primesa").ToString()
-                        printVlaga = reader("vlaga").ToString()
-                        printAfla = reader("aflatox").ToString()
+                        ' A quality value that was never measured is NULL and counts as 0.
+                        printPrimesa = If(IsDBNull(reader("primesa")), 0, reader("primesa"))
+                        printVlaga = If(IsDBNull(reader("vlaga")), 0, reader("vlaga"))
+                        printAfla = If(IsDBNull(reader("aflatox")), 0, reader("aflatox"))
                         printTemperatura = reader("temperatura").ToString()
                         printNapomena = reader("napomena").ToString()
-                        printHekto = reader("hektolitar").ToString()
+                        printHekto = If(IsDBNull(reader("hektolitar")), 0, reader("hektolitar"))
 
                         printTara = reader("tara").ToString()
                         ' Netto and brutto are kept as numbers because the deduction calculations

@@ -11,9 +11,9 @@ Partial Public Class Form1
     ''' PrimesaControl parameter.
     ''' </summary>
     Public Sub LoadVagarskaList(prazanMerenje As Boolean, primesaControl As Double, kategorija As String)
-        ' The total adds the three deductions to the net instead of subtracting them. For example,
-        ' a net of 10000 with deductions of 200, 50 and 0 kg gives 10250. UkupnoBonifikacija
-        ' further down is the same sum without the net, 250 in that example.
+        ' The calculations give a deduction as negative kilograms and a bonus as positive ones, so
+        ' the total is their sum with the net. For example, a net of 10000 with -200, -50 and 0 kg
+        ' gives 9750. UkupnoBonifikacija further down is the same sum without the net, -250 there.
         GlobalisParameterek.printUkupnoMinusKG = GlobalisParameterek.printNetto + GlobalisParameterek.printVlagaMinusKG + GlobalisParameterek.printPrimesaMinusKG + GlobalisParameterek.printHektoMinusKG
         ' These refreshes run before any parameter of this call is set.
         Me.RVVagarskaList.RefreshReport()
@@ -36,10 +36,9 @@ Partial Public Class Form1
         Dim NazivFirmaRep As New ReportParameter("NazivFirma", GlobalisParameterek.printNaziv.ToString)
         Dim AdresaFirmaRep As New ReportParameter("AdresaFirma", GlobalisParameterek.printAdresa.ToString)
         Dim PIBRep As New ReportParameter("PIB", GlobalisParameterek.printPIB.ToString)
-        ' The serial number is the selected weighing number plus the two-digit year of the current
-        ' clock, not of the weighing date. A slip reprinted in a later year therefore gets a
-        ' different suffix.
-        Dim RedniBroj As New ReportParameter("RedniBroj", CStr(GlobalisParameterek.selectedMerenjeToPrint) + "-" + Format(Now(), "yy"))
+        ' The serial number is the selected weighing number plus the two-digit year of its first
+        ' weighing, so a slip reprinted in a later year keeps its number.
+        Dim RedniBroj As New ReportParameter("RedniBroj", CStr(GlobalisParameterek.selectedMerenjeToPrint) + "-" + Format(GlobalisParameterek.printPrvoMerenjeD, "yy"))
         Dim NazivPartnera As New ReportParameter("NazivPartnera", GlobalisParameterek.printPartner)
         Dim RegistracijaRep As New ReportParameter("Registracija", GlobalisParameterek.printRegistracija)
         Dim RobaRep As New ReportParameter("Roba", GlobalisParameterek.printRoba)

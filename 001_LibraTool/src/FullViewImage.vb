@@ -18,9 +18,11 @@ Public Class FullViewImage
         AddHandler printDocument.PrintPage, AddressOf printImageFromPictureBox
         printDocument.PrinterSettings.DefaultPageSettings.Landscape = True
 
-        Dim printpreview As New PrintPreviewDialog
-        printpreview.Document = printDocument
-        printpreview.ShowDialog()
+        Using printpreview As New PrintPreviewDialog
+            printpreview.Document = printDocument
+            printpreview.ShowDialog()
+        End Using
+        printDocument.Dispose()
         Dim printdone As Boolean = False
     End Sub
     Public Sub printImageFromPictureBox(sender As Object, e As PrintPageEventArgs)
@@ -28,10 +30,11 @@ Public Class FullViewImage
             ' The cast throws unless the box holds an Image of Bgr bytes; any other colour or
             ' depth type fails here.
             Dim image As Emgu.CV.Image(Of Bgr, Byte) = CType(ImageBox1.Image, Emgu.CV.Image(Of Bgr, Byte))
-            Dim bitmap As Bitmap = image.ToBitmap()
             ' Drawn unscaled from the page's top-left corner, so a picture larger than the page is
             ' clipped.
-            e.Graphics.DrawImage(bitmap, 0, 0)
+            Using bitmap As Bitmap = image.ToBitmap()
+                e.Graphics.DrawImage(bitmap, 0, 0)
+            End Using
         End If
         ' Always one page; an empty box prints a blank page.
         e.HasMorePages = False

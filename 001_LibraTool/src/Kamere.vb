@@ -88,42 +88,41 @@ Module Kamere
         Dim aktualisKameraOszlop = 0
 
         For Each kamera In My.Settings.CamerasArray
-            ' Two trailing characters are dropped in all before the rest is opened as the capture
-            ' source.
+            ' The entry's last character is the camera's ID; the rest is the capture source.
             kamera = kamera.Remove(kamera.Length - 1)
-            Dim link = kamera.Remove(kamera.Length - 1)
+            Dim link = kamera
 
 
-            Dim capture As New Capture(link)
+            Using capture As New Capture(link)
 
-            Dim imageBox As New Emgu.CV.UI.ImageBox()
-            imageBox.SizeMode = PictureBoxSizeMode.Zoom
-            imageBox.Dock = DockStyle.Fill
-            imageBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-
-
-            imageBox.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
-            ' Placement follows list order: 0 top left, 1 top right, 2 bottom left, 3 bottom
-            ' right; other entries get no box.
-            If aktualisKamerasingle = 0 Then
-
-                ImageShow.ImageBox1.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
-            ElseIf aktualisKamerasingle = 1 Then
-                ImageShow.ImageBox2.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
-
-            ElseIf aktualisKamerasingle = 2 Then
-
-                ImageShow.ImageBox3.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
-
-            ElseIf aktualisKamerasingle = 3 Then
-                ImageShow.ImageBox4.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
-
-            End If
+                Dim imageBox As New Emgu.CV.UI.ImageBox()
+                imageBox.SizeMode = PictureBoxSizeMode.Zoom
+                imageBox.Dock = DockStyle.Fill
+                imageBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 
 
-            aktualisKamerasingle = aktualisKamerasingle + 1
+                imageBox.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                ' Placement follows list order: 0 top left, 1 top right, 2 bottom left, 3 bottom
+                ' right; other entries get no box.
+                If aktualisKamerasingle = 0 Then
+
+                    ImageShow.ImageBox1.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                ElseIf aktualisKamerasingle = 1 Then
+                    ImageShow.ImageBox2.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+
+                ElseIf aktualisKamerasingle = 2 Then
+
+                    ImageShow.ImageBox3.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+
+                ElseIf aktualisKamerasingle = 3 Then
+                    ImageShow.ImageBox4.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+
+                End If
 
 
+                aktualisKamerasingle = aktualisKamerasingle + 1
+
+            End Using
 
 
 
@@ -133,37 +132,43 @@ Module Kamere
         Dim connSettingsDatabase As MySqlConnection = New MySqlConnection(connNormalDatabase)
         Dim insertQuery As String = "INSERT INTO merenjeslike (ImageFile, MerenjeId, CameraID) VALUES (@ImageFile, @MerenjeId, @CameraID)"
 
-        ' A connection failure here reaches the caller; the first insert error ends the loop
-        ' silently.
+        ' A connection failure here reaches the caller. A camera without a picture or a failed
+        ' insert is reported, and the other cameras are still stored; a camera list that was never
+        ' saved stores nothing.
         connSettingsDatabase.Open()
         Try
             For Each kamera In My.Settings.CamerasArray
+                Try
 
 
-                Dim capture As New Capture(kamera.Remove(kamera.Length - 1))
-                Dim frame As Mat = capture.QueryFrame()
+                    Using capture As New Capture(kamera.Remove(kamera.Length - 1))
+                        Dim frame As Mat = capture.QueryFrame()
 
 
 
-                Dim fileContent As Byte() = MatToByteArray(frame)
+                        Dim fileContent As Byte() = MatToByteArray(frame)
 
-                Using insertCommand As MySqlCommand = New MySqlCommand(insertQuery, connSettingsDatabase)
-                    Using insertAdapter As MySqlDataAdapter = New MySqlDataAdapter(insertCommand)
+                        Using insertCommand As MySqlCommand = New MySqlCommand(insertQuery, connSettingsDatabase)
+                            Using insertAdapter As MySqlDataAdapter = New MySqlDataAdapter(insertCommand)
 
-                        insertCommand.Parameters.AddWithValue("@ImageFile", fileContent)
-                        insertCommand.Parameters.AddWithValue("@MerenjeId", merenjeID)
-                        ' The entry's last character becomes CameraID; the entry without it was
-                        ' opened as the capture URL.
-                        insertCommand.Parameters.AddWithValue("@CameraID", kamera.Last)
-
-
-                        insertCommand.ExecuteNonQuery()
+                                insertCommand.Parameters.AddWithValue("@ImageFile", fileContent)
+                                insertCommand.Parameters.AddWithValue("@MerenjeId", merenjeID)
+                                ' The entry's last character becomes CameraID; the entry without it was
+                                ' opened as the capture URL.
+                                insertCommand.Parameters.AddWithValue("@CameraID", kamera.Last)
 
 
+                                insertCommand.ExecuteNonQuery()
+
+
+                            End Using
+
+
+                        End Using
                     End Using
-
-
-                End Using
+                Catch ex As Exception
+                    MessageBox.Show("Kamera - " & ex.Message)
+                End Try
             Next
         Catch ex As Exception
 

@@ -48,6 +48,7 @@ Module Products
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -89,6 +90,7 @@ Module Products
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         conn.Close()
     End Function
@@ -112,6 +114,7 @@ Module Products
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -138,7 +141,7 @@ Module Products
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         conn.Close()
     End Function
@@ -165,7 +168,8 @@ Module Products
     ''' <summary>
     ''' Looks up by name rather than ID. If several rows share the name, the last row read wins; if
     ''' none match, the module fields are left unchanged. Values are assigned exactly as read, so a
-    ''' NULL column leaves DBNull in the field.
+    ''' NULL column leaves DBNull in the field. A failed lookup is shown and sets every field to 0,
+    ''' so no earlier product's limits remain.
     ''' </summary>
     Public Function getProductsControlValues(productName)
         Dim conn As New MySqlConnection(connSettingsDatabase)
@@ -195,6 +199,17 @@ Module Products
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            aflatoxControl = 0
+            vlagaControl = 0
+            primesaControl = 0
+            temperaturaControl = 0
+            hektolitarControl = 0
+            aflatoxMinControl = 0
+            vlagaMinControl = 0
+            primesaMinControl = 0
+            hektolitarMinControl = 0
+            temperaturaMinControl = 0
         End Try
         conn.Close()
     End Function

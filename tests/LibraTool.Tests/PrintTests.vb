@@ -16,6 +16,10 @@ Public Class PrintTests
 
         Click(f, f.adgUnlockedMeasureHistory, "adgUnlockedMeasureHistory_CellClick", open)
         Assert.False(f.btnPrintDocument.Enabled)
+        ' A click that leaves no locked row selected (a ctrl-click) leaves Štampaj off.
+        f.adgLockedMeasureHistory.ClearSelection()
+        CallPrivate(f, "adgLockedMeasureHistory_CellClick", f.adgLockedMeasureHistory, New DataGridViewCellEventArgs(0, 0))
+        Assert.False(f.btnPrintDocument.Enabled)
         Assert.Empty(Print(f, id))
 
         Dim list = f.RVVagarskaList.LocalReport.GetParameters()
@@ -26,7 +30,7 @@ Public Class PrintTests
             Assert.Equal("Glavna 1", p("AdresaFirma").Values(0))
             Assert.Equal("123456789", p("PIB").Values(0))
             Assert.Equal(Convert.ToBase64String(Logo), p("logo").Values(0))
-            Assert.Equal(id & "-" & Format(Now, "yy"), p("RedniBroj").Values(0))
+            Assert.Equal(id & "-25", p("RedniBroj").Values(0))
             Assert.Equal("Agro " & id, p("NazivPartnera").Values(0))
         Next
         ' Limits of 14.5 % moisture and 2.5 % impurity on 10000 kg take 1 % each.
@@ -75,6 +79,17 @@ Public Class PrintTests
         Assert.Equal({"20000", "30000", "-100", "-100", "9900"},
                      {"PMerenjeKG", "DMerenjeKG", "PrimesaMinusKG", "UkupnoBonifikacija", "UkupnoNetto"}.Select(Function(n) list(n).Values(0)))
         Assert.Equal("", f.RVVagarskaPotvrda.LocalReport.GetParameters()("image1").Values(0))
+    End Sub
+
+    <Fact>
+    Public Sub AQualityValueNeverMeasuredPrintsAsZero()
+        FreshDatabase()
+        Dim id = ClosedWeighing("kukuruz", False, 15.5, pictures:=0)
+        Sql($"UPDATE {DbName()}.merenje SET Vlaga = NULL")
+        Dim f = LogIn("0000", "1234")
+        Assert.Empty(Print(f, id))
+        Dim list = f.RVVagarskaList.LocalReport.GetParameters()
+        Assert.Equal({"0", "0", "-100", "9900"}, {"CurrentVlaga", "VlagaMinusKG", "PrimesaMinusKG", "UkupnoNetto"}.Select(Function(n) list(n).Values(0)))
     End Sub
 
     ' 1x1 PNG stored as the company logo.

@@ -89,6 +89,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub WeighingListsThatCannotBeReadAreReportedAndFormOneStillLoads()
+        FreshDatabase()
+        Sql($"ALTER TABLE {DbName()}.merenje DROP COLUMN Deleted")
+        Dim f = LogIn("0000", DialogResult.OK, DialogResult.OK, "1234")
+        Assert.Equal({"Lezaratalan meresek lekereseben hiba lepett fel", "Lezart meresek lekereseben hiba lepett fel", "Promena"}, LastDialogs)
+        Assert.NotNull(f.adgProducts.DataSource)
+    End Sub
+
+    <Fact>
     Public Sub LeavingThePinAtZeroClosesTheProgram()
         FreshDatabase()
         Dim closed = False
@@ -107,6 +116,9 @@ Public Class StartTests
         f.Guna2Button1.PerformClick()
         CallPrivate(f, "Timer1_Tick", f, EventArgs.Empty)
         Assert.Equal("04:58", f.lblSecond.Text)
+        ' A scale port that does not open leaves the countdown running.
+        Assert.Equal(0.0, f.PreuzmiTezinaOdVage(1, 3))
+        Assert.True(f.Timer1.Enabled)
     End Sub
 
     <Fact>

@@ -75,6 +75,11 @@ Public Class WeighingTests
         Return poll
     End Function
 
+    ''' <summary>The cameras that CheckImages holds open.</summary>
+    Private Shared Function Captures() As IList
+        Return GetType(CheckImages).GetField("cameraCaptures", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Forms.CheckImages)
+    End Function
+
     ''' <summary>Waits inside a dialog until CheckImages has loaded its pictures.</summary>
     Private Shared Sub WaitForPictures(c As CheckImages)
         For i = 1 To 100
@@ -103,7 +108,9 @@ Public Class WeighingTests
             f.btnSendWeightData.PerformClick()
             f.rbLager.Checked = True
             f.btnSendWeightData.PerformClick()
-            Assert.Equal({"Odaberite: otkup ili prodaja za ovo merenje.", "Težina ne može biti nula."}, d.Texts)
+            f.tbMeasureWeight.Text = ""
+            f.btnSendWeightData.PerformClick()
+            Assert.Equal({"Odaberite: otkup ili prodaja za ovo merenje.", "Težina ne može biti nula.", "Težina ne može biti nula."}, d.Texts)
         End Using
         Weigh(20000)
         f.tbMPartner.Text = "Nema"
@@ -115,6 +122,13 @@ Public Class WeighingTests
             Assert.Equal({"Morate uneti važećeg partnera.", "Morate uneti važećeg vozača.", "Morate uneti važećeg roba.",
                           "Morate uneti važećeg registracija.", "Molimo te da popuniš sva polja"}, d.Texts)
         End Using
+        ' An enabled quality field left empty is not filled in.
+        FillMeasure(f)
+        f.tbVlaga.Text = ""
+        Using d As New Dialogs()
+            f.btnSendWeightData.PerformClick()
+            Assert.Equal({"Molimo te da popuniš sva polja"}, d.Texts)
+        End Using
         Assert.Equal(0L, Row("SELECT COUNT(*) FROM merenje")(0))
     End Sub
 
@@ -123,13 +137,13 @@ Public Class WeighingTests
         Dim f = Weighbridge()
         FillMeasure(f)
         f.tbNapomena.Text = "prva tura"
-        Weigh(20000)
+        Weigh(20000.5)
         Using d As New Dialogs()
             f.btnSendWeightData.PerformClick()
             Assert.Empty(d.Texts)
         End Using
         Dim m = Row("SELECT * FROM merenje")
-        Assert.Equal(New Object() {20000.0, 0.0, 16.0, 3.0, 74.0, 14.0, 2.0, 72.0, 76.0},
+        Assert.Equal(New Object() {20000.5, 0.0, 16.0, 3.0, 74.0, 14.0, 2.0, 72.0, 76.0},
                      New Object() {m("Brutto"), m("Tara"), m("Vlaga"), m("Primesa"), m("Hektolitar"), m("vlagacontrol"), m("primesacontrol"), m("hektolitarcontrol"), m("hektolitarmincontrol")})
         Assert.Equal(New Object() {1, 1, 1, 1}, New Object() {m("Partner"), m("Vozac"), m("Registracija"), m("Artikli")})
         Assert.True(m("otkup"))
@@ -148,10 +162,19 @@ Public Class WeighingTests
             Assert.Empty(d.Texts)
         End Using
         m = Row("SELECT * FROM merenje WHERE ID = 2")
-        Assert.Equal(New Object() {0.0, 20000.0}, New Object() {m("Brutto"), m("Tara")})
+        Assert.Equal(New Object() {0.0, 20000.5}, New Object() {m("Brutto"), m("Tara")})
         Assert.True(m("PrazanMerenje"))
         Assert.False(f.cbIsEmptyMeasure.Checked)
         Assert.Equal(2, f.adgUnlockedMeasureHistory.Rows.Count)
+
+        ' Limits that cannot be read are reported, and no earlier product's limits are used.
+        Sql("ALTER TABLE libratool_settings.artikli DROP COLUMN TemperaturaMinControl")
+        FillMeasure(f, "Kukuruz")
+        Using d As New Dialogs()
+            f.btnSendWeightData.PerformClick()
+            Assert.StartsWith("Unknown column", d.Texts.Single())
+        End Using
+        Assert.Equal(0.0, Row("SELECT hektolitarcontrol FROM merenje WHERE ID = 3")(0))
     End Sub
 
     <Fact>
@@ -172,6 +195,27 @@ Public Class WeighingTests
         Assert.Equal(1, m("operater2"))
         Assert.Equal(0, f.adgUnlockedMeasureHistory.Rows.Count)
         Assert.Equal(1, f.adgLockedMeasureHistory.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondWeighingWithoutQualityClosesAndOneThatCannotReadOrCloseItsRowIsReported()
+        Dim f = Weighbridge("INSERT INTO merenje (Partner, Artikli, PrazanMerenje, Brutto, Tara, Netto, PMerenje, Zavrsen) VALUES " &
+                            "(1, 1, 0, NULL, 0, 0, NOW(), 0), (1, 1, 0, 20000, 0, 0, NOW(), 0), (1, 1, 0, 20000, 0, 0, NOW(), 0)")
+        Weigh(8000)
+        Dim lock = Function(id As Integer)
+                       f.adgUnlockedMeasureHistory.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ID").Value) = id).Selected = True
+                       Using d As New Dialogs()
+                           f.btnSetMeasureLock.PerformClick()
+                           Return String.Join("|", d.Texts)
+                       End Using
+                   End Function
+        Assert.Contains("DBNull", lock(1))
+        ' Moisture, impurity and hectolitre never measured (NULL) deduct nothing.
+        Assert.Equal("", lock(2))
+        Sql($"ALTER TABLE {DbName()}.merenje DROP COLUMN operater2")
+        Assert.StartsWith("Unknown column", lock(3))
+        Assert.Equal(New Object() {False, True, False}, Sql($"SELECT Zavrsen FROM {DbName()}.merenje ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+        Assert.Equal(New Object() {12000.0, 0.0}, Sql($"SELECT nettobonkg FROM {DbName()}.merenje WHERE ID > 1 ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
     End Sub
 
     ''' <summary>The first weighing is brutto, or tara when the truck came in empty; the second
@@ -255,6 +299,8 @@ Public Class WeighingTests
             f.btnSendWeightData.PerformClick()
             Assert.Equal({"Slike za merenje"}, d.Texts)
         End Using
+        Pump(300)
+        Assert.Empty(Captures())
         Assert.Equal(2, nested.Count)
         Assert.Equal("Slika", nested(0))
         Assert.Equal(New Size(6, 4), shown)
@@ -279,8 +325,27 @@ Public Class WeighingTests
             Assert.Equal({"Slike za merenje"}, d.Texts)
         End Using
         Assert.False(sendable)
+        Pump(300)
+        Assert.Empty(Captures())
         Assert.Equal(12000.0, Row("SELECT Netto FROM merenje")(0))
         Assert.Equal(2L, Row("SELECT COUNT(*) FROM merenjeslike WHERE MerenjeId = 1")(0))
+    End Sub
+
+    <Fact>
+    Public Sub ACameraWithoutAPictureIsReportedAndTheOthersAreStored()
+        Dim f = Weighbridge(camera:=Path.Combine(Path.GetTempPath(), "nema.png"))
+        Sql("INSERT INTO libratool_settings.kamere (Naziv, ConnectionUrl) VALUES ('Izlaz', @p0)", Camera())
+        Kamere.getAllCameras()
+        Kamere.checkActiveCameras()
+        Try
+            Using d As New Dialogs()
+                Kamere.sendImagesToDB(7)
+                Assert.StartsWith("Kamera - ", d.Texts.Single())
+            End Using
+            Assert.Equal(New Object() {7, 2}, Row("SELECT MerenjeId, CameraID FROM merenjeslike").ItemArray)
+        Finally
+            Global.LibraTool.My.MySettings.Default.CamerasArray.Clear()
+        End Try
     End Sub
 
     <Fact>
@@ -297,6 +362,9 @@ Public Class WeighingTests
             Assert.Equal({"Slike za merenje"}, d.Texts)
         End Using
         Assert.Equal({False, False, True}, buttons)
+        Forms.ImageShow.Show()
+        Assert.NotNull(Forms.ImageShow.ImageBox1.Image)
+        Forms.ImageShow.Close()
         Sql("DELETE FROM libratool_settings.kamere")
         Using d As New Dialogs()
             f.btnViewCameraImages.PerformClick()
@@ -323,18 +391,23 @@ Public Class WeighingTests
 
     <Fact>
     Public Sub DoubleClickingAnOpenWeighingShowsItsDetails()
-        Dim f = Weighbridge("INSERT INTO merenje (Partner, Vozac, Registracija, Artikli, Brutto, PMerenje, Zavrsen, operater, prodaje) VALUES (1, 1, 1, 2, 20000, NOW(), 0, 1, 1)")
+        Dim f = Weighbridge("INSERT INTO merenje (Partner, Vozac, Registracija, Artikli, Brutto, PMerenje, Zavrsen, operater, prodaje) VALUES (1, 1, 1, 2, 20000, NOW(), 0, 1, 1), (9, 1, 1, 2, 15000, NOW() - INTERVAL 1 HOUR, 0, 1, 0)")
         Dim shown As String() = Nothing
-        f.adgUnlockedMeasureHistory.Rows(0).Selected = True
-        Using d As New Dialogs(New Action(Of Form)(Sub(x As Form)
-                                                       Dim c = CType(x, CurrentMerenje)
-                                                       shown = {c.Partner.Text, c.KG.Text, c.Driver.Text, c.Roba.Text, c.Registracija.Text, c.TipMerenje.Text, c.Operater.Text}
-                                                       c.Close()
-                                                   End Sub))
-            CallPrivate(f.adgUnlockedMeasureHistory, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
-            Assert.Equal({"Merenje info"}, d.Texts)
-        End Using
-        Assert.Equal({"Agro", "20000", "Marko", "Kukuruz", "SU-123", "PRODAJE", "admin"}, shown)
+        Dim details = Function(row As Integer)
+                          f.adgUnlockedMeasureHistory.Rows(row).Selected = True
+                          Using d As New Dialogs(New Action(Of Form)(Sub(x As Form)
+                                                                         Dim c = CType(x, CurrentMerenje)
+                                                                         shown = {c.Partner.Text, c.KG.Text, c.Driver.Text, c.Roba.Text, c.Registracija.Text, c.TipMerenje.Text, c.Operater.Text}
+                                                                         c.Close()
+                                                                     End Sub))
+                              CallPrivate(f.adgUnlockedMeasureHistory, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row))
+                              Assert.Equal({"Merenje info"}, d.Texts)
+                          End Using
+                          Return shown
+                      End Function
+        Assert.Equal({"Agro", "20000", "Marko", "Kukuruz", "SU-123", "PRODAJE", "admin"}, details(0))
+        ' Partner 9 does not exist.
+        Assert.Equal({"", "15000", "Marko", "Kukuruz", "SU-123", "OTKUP", "admin"}, details(1))
     End Sub
 
     <Fact>
