@@ -18,7 +18,7 @@ Module Drivers
                 End Using
             End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         connSettingsDatabase.Close()
 
@@ -44,7 +44,7 @@ Module Drivers
                 End Using
             End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         connSettingsDatabase.Close()
 
@@ -68,7 +68,7 @@ Module Drivers
                 End Using
             End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         connSettingsDatabase.Close()
 
@@ -77,7 +77,7 @@ Module Drivers
 
     ''' <summary>
     ''' Fill opens and closes the connection on its own, so no Open call precedes it. If the query
-    ''' fails, Nothing is returned.
+    ''' fails, the error is shown and Nothing is returned.
     ''' </summary>
     Public Function getAllDrivers()
         Dim connSettingsDatabase As New MySqlConnection(GlobalisParameterek.connSettingsDatabase)
@@ -98,7 +98,7 @@ Module Drivers
                 End Using
             End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         connSettingsDatabase.Close()
     End Function

@@ -235,8 +235,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Saves a new product from the form fields. A limit box holding non-numeric text makes the
-    ''' Double conversion below throw before anything is sent.
+    ''' Saves a new product from the form fields. A limit box that is empty or holds no number
+    ''' counts as 0.
     ''' </summary>
     Private Sub btnUploadProduct_Click(sender As Object, e As EventArgs) Handles btnUploadProduct.Click
         Dim tempAflatoxControl As Double
@@ -251,24 +251,23 @@ Partial Public Class Form1
         Dim tempMinTemperatureControl As Double
         Dim tempMinHektoControl As Double
 
-        ' Text-to-Double conversion follows the current culture, so the decimal separator must
-        ' match it.
-        tempAflatoxControl = tbAflatoxControl.Text           ' Upper aflatox control
-        tempVlagaControl = tbVlagaControl.Text
-        tempPrimesaControl = tbPrimesaControl.Text
-        tempTemperatureControl = tbTemperatureControl.Text
-        tempHektoControl = tbHektoControl.Text
+        ' ConvertToDouble takes either a dot or a comma as the decimal separator.
+        tempAflatoxControl = GlobalisParameterek.ConvertToDouble(tbAflatoxControl.Text)           ' Upper aflatox control
+        tempVlagaControl = GlobalisParameterek.ConvertToDouble(tbVlagaControl.Text)
+        tempPrimesaControl = GlobalisParameterek.ConvertToDouble(tbPrimesaControl.Text)
+        tempTemperatureControl = GlobalisParameterek.ConvertToDouble(tbTemperatureControl.Text)
+        tempHektoControl = GlobalisParameterek.ConvertToDouble(tbHektoControl.Text)
 
         ' Lower limits are clamped when the array is built: -2.5 is sent as 0 and 3.1 as 3.1.
         ' Upper limits are sent unchanged.
-        tempMinAflatoxControl = tbMinAflatoxControl.Text            ' Lower aflatox control
-        tempMinVlagaControl = tbMinVlagaControl.Text
-        tempMinPrimesaControl = tbMinPrimesaControl.Text
-        tempMinTemperatureControl = tbMinTemperatureControl.Text
+        tempMinAflatoxControl = GlobalisParameterek.ConvertToDouble(tbMinAflatoxControl.Text)            ' Lower aflatox control
+        tempMinVlagaControl = GlobalisParameterek.ConvertToDouble(tbMinVlagaControl.Text)
+        tempMinPrimesaControl = GlobalisParameterek.ConvertToDouble(tbMinPrimesaControl.Text)
+        tempMinTemperatureControl = GlobalisParameterek.ConvertToDouble(tbMinTemperatureControl.Text)
         ' Array positions must match what Products.sendProduct expects. Flags go aflatox, primesa,
         ' vlaga, temperature, hekto. Upper limits go aflatox, vlaga, primesa, temperature, hekto.
         ' Lower limits go aflatox, vlaga, primesa, hekto, temperature. Index 11 is the category.
-        tempMinHektoControl = tbMinHektoControl.Text
+        tempMinHektoControl = GlobalisParameterek.ConvertToDouble(tbMinHektoControl.Text)
 
 
         ' Sve izmjere su u parametrima!
@@ -347,8 +346,8 @@ Partial Public Class Form1
 
         Dim odabraniArtikalConn As New MySql.Data.MySqlClient.MySqlConnection(connSettingsDatabase)
 
-        ' Errors are caught without any message. Fields set before the failing one keep their new
-        ' values, and the rest keep their old ones.
+        ' An error is shown, and the edit is emptied so that no mix of two products' fields can be
+        ' saved.
         Try
             odabraniArtikalConn.Open()
 
@@ -385,7 +384,9 @@ Partial Public Class Form1
                 End Using
             End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            tbProductId.Clear()
+            clearEveryProductTextbox()
         End Try
 
         ' Close runs after the Try even when Open failed, so the connection is closed on both
@@ -410,17 +411,17 @@ Partial Public Class Form1
         Dim tempMinTemperatureControl As Double
         Dim tempMinHektoControl As Double
 
-        tempAflatoxControl = tbAflatoxControl.Text          ' Upper aflatox control
-        tempVlagaControl = tbVlagaControl.Text
-        tempPrimesaControl = tbPrimesaControl.Text
-        tempTemperatureControl = tbTemperatureControl.Text
-        tempHektoControl = tbHektoControl.Text
+        tempAflatoxControl = GlobalisParameterek.ConvertToDouble(tbAflatoxControl.Text)          ' Upper aflatox control
+        tempVlagaControl = GlobalisParameterek.ConvertToDouble(tbVlagaControl.Text)
+        tempPrimesaControl = GlobalisParameterek.ConvertToDouble(tbPrimesaControl.Text)
+        tempTemperatureControl = GlobalisParameterek.ConvertToDouble(tbTemperatureControl.Text)
+        tempHektoControl = GlobalisParameterek.ConvertToDouble(tbHektoControl.Text)
 
-        tempMinAflatoxControl = tbMinAflatoxControl.Text            ' Lower aflatox control
-        tempMinVlagaControl = tbMinVlagaControl.Text
-        tempMinPrimesaControl = tbMinPrimesaControl.Text
-        tempMinTemperatureControl = tbMinTemperatureControl.Text
-        tempMinHektoControl = tbMinHektoControl.Text
+        tempMinAflatoxControl = GlobalisParameterek.ConvertToDouble(tbMinAflatoxControl.Text)            ' Lower aflatox control
+        tempMinVlagaControl = GlobalisParameterek.ConvertToDouble(tbMinVlagaControl.Text)
+        tempMinPrimesaControl = GlobalisParameterek.ConvertToDouble(tbMinPrimesaControl.Text)
+        tempMinTemperatureControl = GlobalisParameterek.ConvertToDouble(tbMinTemperatureControl.Text)
+        tempMinHektoControl = GlobalisParameterek.ConvertToDouble(tbMinHektoControl.Text)
 
         ' Sve izmjere su u parametrima!
         Products.updateProduct({tbProductId.Text,

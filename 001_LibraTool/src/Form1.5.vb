@@ -185,7 +185,9 @@ Partial Public Class Form1
     Private Sub adgPartners_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles adgPartners.CellDoubleClick
         ' Order matters. Setting the id first puts its handler into edit mode (Update/Delete on,
         ' Upload off), so the name handler that fires next sees an id and locks the grid. Indexes
-        ' 0-5 assume the columns id, name, phone, JMBG, farm number, PIB.
+        ' 0-5 assume the columns id, name, phone, JMBG, farm number, PIB. With no row selected, such
+        ' as a header double-click after a refresh, nothing is loaded.
+        If adgPartners.SelectedCells.Count = 0 Then Return
         tbPartnerId.Text = adgPartners.SelectedCells(0).Value.ToString
         tbNewPartner.Text = adgPartners.SelectedCells(1).Value.ToString
         tbPartnerPhone.Text = adgPartners.SelectedCells(2).Value.ToString
@@ -324,6 +326,7 @@ Partial Public Class Form1
 
     Private Sub adgDrivers_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles adgDrivers.CellDoubleClick
         ' Set the id before the name so the name handler sees edit mode and locks the grid.
+        If adgDrivers.SelectedCells.Count = 0 Then Return
         tbDriverId.Text = adgDrivers.SelectedCells(0).Value.ToString
         tbNewDriver.Text = adgDrivers.SelectedCells(1).Value.ToString
     End Sub
@@ -433,6 +436,7 @@ Partial Public Class Form1
     End Sub
     Private Sub adgRegistrations_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles adgRegistrations.CellDoubleClick
         ' Id first, then the registration text. The order triggers the edit-mode handlers.
+        If adgRegistrations.SelectedCells.Count = 0 Then Return
         tbRegistrationId.Text = adgRegistrations.SelectedCells(0).Value.ToString
         tbNewRegistration.Text = adgRegistrations.SelectedCells(1).Value.ToString
     End Sub

@@ -13,21 +13,20 @@ Partial Public Class Form1
 
     Private Sub btnSimulacija_Click(sender As Object, e As EventArgs) Handles btnSimulacija.Click
 
-        ' Each Double is filled from text by implicit conversion, which uses the current culture
-        ' and throws InvalidCastException on empty or non-numeric text, so every simulation box
-        ' must hold a number before the click.
-        Dim Vlaga As Double = tbSimulacijaVlaga.Text
-        Dim Primesa As Double = tbSimulacijaPrimesa.Text
-        Dim Hektolirar As Double = tbSimulacijaHektolitar.Text
+        ' Each Double is read with ConvertToDouble, so a box that is empty or holds no number
+        ' counts as 0.
+        Dim Vlaga As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaVlaga.Text)
+        Dim Primesa As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaPrimesa.Text)
+        Dim Hektolirar As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaHektolitar.Text)
 
-        Dim VlagaControl As Double = tbVlagaControl.Text
-        Dim MinVlagaControl As Double = tbMinVlagaControl.Text
+        Dim VlagaControl As Double = GlobalisParameterek.ConvertToDouble(tbVlagaControl.Text)
+        Dim MinVlagaControl As Double = GlobalisParameterek.ConvertToDouble(tbMinVlagaControl.Text)
 
-        Dim PrimesaControl As Double = tbPrimesaControl.Text
-        Dim MinPrimesaControl As Double = tbMinPrimesaControl.Text
+        Dim PrimesaControl As Double = GlobalisParameterek.ConvertToDouble(tbPrimesaControl.Text)
+        Dim MinPrimesaControl As Double = GlobalisParameterek.ConvertToDouble(tbMinPrimesaControl.Text)
 
-        Dim HektoControl As Double = tbHektoControl.Text
-        Dim MinHektoControl As Double = tbMinHektoControl.Text
+        Dim HektoControl As Double = GlobalisParameterek.ConvertToDouble(tbHektoControl.Text)
+        Dim MinHektoControl As Double = GlobalisParameterek.ConvertToDouble(tbMinHektoControl.Text)
 
 
         Dim product As String

@@ -46,7 +46,7 @@ Module Merenje
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             conn.Close()
         End Try

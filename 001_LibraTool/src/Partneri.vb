@@ -24,6 +24,7 @@ Module Partneri
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -54,6 +55,7 @@ Module Partneri
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         conn.Close()
     End Function
@@ -78,6 +80,7 @@ Module Partneri
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -104,7 +107,7 @@ Module Partneri
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         conn.Close()
     End Function

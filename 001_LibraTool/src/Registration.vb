@@ -20,6 +20,7 @@ Module Registration
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -44,6 +45,7 @@ Module Registration
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         conn.Close()
     End Function
@@ -67,6 +69,7 @@ Module Registration
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -94,7 +97,7 @@ Module Registration
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         conn.Close()
     End Function

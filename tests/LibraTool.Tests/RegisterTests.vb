@@ -41,9 +41,10 @@ Public Class RegisterTests
         Assert.True(f.btnUpdateProduct.Enabled And f.btnDeleteProduct.Enabled And f.btnCloseEdit.Enabled)
         f.tbNewProductName.Text = "Kukuruz"
         f.tbVlagaControl.Text = "15"
+        f.tbMinVlagaControl.Text = ""
         f.btnUpdateProduct.PerformClick()
         row = Settings("artikli").Rows(0)
-        Assert.Equal({"Kukuruz", 15.0, "kukuruz"}, {row("Naziv"), row("VlagaControl"), row("Kategorija")})
+        Assert.Equal({"Kukuruz", 15.0, 0.0, "kukuruz"}, {row("Naziv"), row("VlagaControl"), row("VlagaMinControl"), row("Kategorija")})
         Assert.True(f.adgProducts.Enabled)
 
         DoubleClickRow(f, f.adgProducts, 0)
@@ -61,6 +62,16 @@ Public Class RegisterTests
             Assert.Equal(If(answer = DialogResult.No, 1, 0), Settings("artikli").Rows.Count)
         Next
         Assert.Equal(0, f.adgProducts.Rows.Count)
+
+        ' A row that cannot be read is reported and leaves no half-loaded edit.
+        f.tbNewProductName.Text = "Soja"
+        f.btnUploadProduct.PerformClick()
+        Sql("UPDATE libratool_settings.artikli SET VlagaControl = NULL")
+        Using d As New Dialogs()
+            DoubleClickRow(f, f.adgProducts, 0)
+            Assert.Single(d.Texts)
+        End Using
+        Assert.Equal({"", ""}, {f.tbProductId.Text, f.tbNewProductName.Text})
     End Sub
 
     <Theory>
@@ -80,7 +91,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub TheSimulationShowsTheDeductionsOnTenTonnesAndAnEmptyBoxFails()
+    Public Sub TheSimulationShowsTheDeductionsOnTenTonnesAndAnEmptyBoxCountsAsZero()
         Dim f = Admin()
         f.btnToProductsTab.PerformClick()
         f.tbNewProductName.Text = "Kukuruz"
@@ -92,9 +103,9 @@ Public Class RegisterTests
         Dim labels = {f.lblSimulacijaVlagaPercent, f.lblSimulacijaPrimesaPercent, f.lblSimulacijaHektolitarPercent,
                       f.lblSimulacijaVlagaKG, f.lblSimulacijaPrimesaKG, f.lblSimulacijaHektolitarKG}
         Assert.Equal("-2%|-1%|0%|-200 kg|-100 kg|0 kg", String.Join("|", labels.Select(Function(l) l.Text)))
-        f.tbSimulacijaHektolitar.Text = ""
-        Assert.Throws(Of InvalidCastException)(Sub() f.btnSimulacija.PerformClick())
-        Assert.Equal("-2%", f.lblSimulacijaVlagaPercent.Text)
+        f.tbSimulacijaVlaga.Text = ""
+        f.btnSimulacija.PerformClick()
+        Assert.Equal("0%|-1%|0%|0 kg|-100 kg|0 kg", String.Join("|", labels.Select(Function(l) l.Text)))
     End Sub
 
     <Fact>
@@ -115,6 +126,9 @@ Public Class RegisterTests
         Assert.Equal(2, f.adgPartners.Rows.Count)
         Assert.Equal({"Stari", "Agro doo"}, f.tbMPartner.AutoCompleteCustomSource.Cast(Of String))
 
+        f.adgPartners.ClearSelection()
+        CallPrivate(f, "adgPartners_CellDoubleClick", f.adgPartners, New DataGridViewCellEventArgs(-1, -1))
+        Assert.Equal("", f.tbPartnerId.Text)
         DoubleClickRow(f, f.adgPartners, 1)
         Assert.Equal({row("ID").ToString, "Agro doo", "021555", "0101990800012", "77", "123456789"},
                      {f.tbPartnerId.Text, f.tbNewPartner.Text, f.tbPartnerPhone.Text, f.tbPartnerJmbg.Text, f.tbPartnerBrojGazdinstva.Text, f.txtParnterPIB.Text})
@@ -160,6 +174,9 @@ Public Class RegisterTests
         Assert.Equal({"Prvi", "Marko"}, names())
         Assert.Equal({2, ""}, {grid.Rows.Count, tbNew.Text})
 
+        grid.ClearSelection()
+        CallPrivate(f, grid.Name & "_CellDoubleClick", grid, New DataGridViewCellEventArgs(-1, -1))
+        Assert.Equal("", tbId.Text)
         DoubleClickRow(f, grid, 1)
         Assert.Equal({Settings(table).Rows(1)("ID").ToString, "Marko"}, {tbId.Text, tbNew.Text})
         Assert.False(grid.Enabled Or c(upload).Enabled)
