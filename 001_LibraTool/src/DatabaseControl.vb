@@ -21,7 +21,7 @@ Public Class DatabaseControl
 
 
         ' Every call makes a new connection object and replaces connM.
-        connM = New MySqlConnection("server=" & serverIp & ";database=" & database & ";user=" & secrets.sqlUser & ";port=" & serverPort & ";password=" & secrets.sqlPort & ";")
+        connM = New MySqlConnection("server=" & serverIp & ";database=" & database & ";user=" & secrets.sqlUser & ";port=" & serverPort & ";password=" & secrets.sqlPassword & ";")
         Try
             connM.Open()
             status = serverIp
@@ -147,11 +147,13 @@ Public Class DatabaseControl
             If imageBuff IsNot Nothing Then
                 Using ms As New MemoryStream(imageBuff)
 
-                    Dim stmImage As Image = Image.FromStream(ms)
                     ' The conversion runs inside the Using while the stream is still open, which
-                    ' Image.FromStream needs for the image to stay readable.
-                    Dim emguImage As Emgu.CV.Image(Of Emgu.CV.Structure.Bgr, Byte) = New Emgu.CV.Image(Of Emgu.CV.Structure.Bgr, Byte)(stmImage)
-                    Return emguImage
+                    ' Image.FromStream needs for the image to stay readable. The Emgu image keeps its
+                    ' own copy, so the intermediate image is released.
+                    Using stmImage As Image = Image.FromStream(ms)
+                        Dim emguImage As Emgu.CV.Image(Of Emgu.CV.Structure.Bgr, Byte) = New Emgu.CV.Image(Of Emgu.CV.Structure.Bgr, Byte)(stmImage)
+                        Return emguImage
+                    End Using
                 End Using
             End If
             MessageBox.Show("Nincs kep")

@@ -23,6 +23,8 @@ Public Class GAC2500Reader
         serialPort.Parity = Parity.None
         serialPort.StopBits = StopBits.One
         serialPort.Handshake = Handshake.None
+        ' Latin-1 keeps a non-breaking space (byte A0) as one, where the default ASCII makes it "?".
+        serialPort.Encoding = System.Text.Encoding.GetEncoding(28591)
         serialPort.Open()
     End Sub
 

@@ -23,6 +23,8 @@ Module Logging
         ' Toolstrip elemek
         For Each ts In parent.Controls.OfType(Of ToolStrip)()
             For Each item As ToolStripItem In ts.Items
+                ' Removed first, so a second call on the same root wires each item once.
+                RemoveHandler item.Click, AddressOf LogToolStripItemClick
                 AddHandler item.Click, AddressOf LogToolStripItemClick
             Next
         Next

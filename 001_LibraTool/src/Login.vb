@@ -69,13 +69,13 @@ Public Class Login
             If osnovniData.Rows.Count = 0 Then
             Else
                 For Each t In osnovniData.Rows
-                    ' A null or missing column ends this row's keys; those already added stay
-                    ' saved.
+                    ' A null column is stored as empty text. A missing column ends this row's keys;
+                    ' those already added stay saved.
                     Try
-                        AddItemOsnovni("naziv", t(1))
-                        AddItemOsnovni("pib", t(2))
-                        AddItemOsnovni("adresa", t(3))
-                        AddItemOsnovni("grad", t(6))
+                        AddItemOsnovni("naziv", t(1).ToString())
+                        AddItemOsnovni("pib", t(2).ToString())
+                        AddItemOsnovni("adresa", t(3).ToString())
+                        AddItemOsnovni("grad", t(6).ToString())
                     Catch ex As Exception
                     End Try
 

@@ -25,6 +25,7 @@ Module OsnovniPodaci_controller
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         conn.Close()
@@ -79,6 +80,8 @@ Module OsnovniPodaci_controller
                 End Using
             End Using
         Catch ex As Exception
+        Finally
+            conn.Close()
         End Try
 
 

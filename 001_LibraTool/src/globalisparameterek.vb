@@ -339,7 +339,7 @@ Module GlobalisParameterek
     End Sub
 
     ''' <summary>
-    ''' Executes the given SQL text as is. Errors are swallowed, so callers get no sign of failure.
+    ''' Executes the given SQL text as is. An error is shown in a message box.
     ''' </summary>
     Public Sub rawUpdateQueryToNormalDb(queryString As String)
         Dim connnormal As New MySqlConnection(connNormalDatabase)
@@ -351,6 +351,7 @@ Module GlobalisParameterek
                 End Using
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         connnormal.Close()
     End Sub
@@ -780,18 +781,20 @@ Module GlobalisParameterek
                                         End Sub
 
                 proc.Start()
+                ' Standard error is drained alongside, so mysqldump cannot stall on a full error
+                ' pipe while standard output is still being copied.
+                Dim errorTask As Task(Of String) = proc.StandardError.ReadToEndAsync()
 
                 ' Aszinkron fájlírási folyamat: FileStream elérése az OS puffereken keresztül
                 Using fs As New FileStream(dumpFilename, FileMode.Create, FileAccess.Write, FileShare.None, 4096, useAsync:=True)
-                    ' Standard output is copied to the file until mysqldump closes it, and only
-                    ' after that is standard error read.
+                    ' Standard output is copied to the file until mysqldump closes it.
                     Await proc.StandardOutput.BaseStream.CopyToAsync(fs)
                 End Using
 
                 ' Várjuk meg, hogy a folyamat lefusson és leálljon
                 Await streamEndTask.Task
                 ' Végül kivárjuk a hibakimenetet is (ezt szükősszerűen szekvenciálisan érdemes)
-                errorOut = Await proc.StandardError.ReadToEndAsync()
+                errorOut = Await errorTask
 
                 If proc.ExitCode <> 0 Then
                     Logovanje("BackUP - " & dumpFilename & " Greška (ExitCode " & proc.ExitCode & "): " & errorOut)

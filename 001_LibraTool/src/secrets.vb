@@ -17,7 +17,8 @@ Module secrets
 
     'MEJL
     Public MejlAdresa As String = "libratool@company.example"
-    Public MejlPass As String = "YOUR_MAIL_PASSWORD"
+    ' The password is kept in the settings of this machine, not in the program.
+    Public MejlPass As String = GetSetting("LibraTool", "Settings", "MejlPass", "")
 
     'SMTP
     Public smtServerHost As String = "mail.company.example"

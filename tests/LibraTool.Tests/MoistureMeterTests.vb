@@ -9,7 +9,7 @@ Public Class MoistureMeterTests
     Implements IDisposable
 
     Private Const Printout As String = "KUKURUZ" & vbCrLf & "14,26 %" & vbCrLf &
-        "72,44 kg/hl" & vbCrLf & "21,3 DEG. C" & vbCrLf & "===================="
+        "72,44" & ChrW(&HA0) & "kg/hl" & vbCrLf & "21,3 DEG. C" & vbCrLf & "===================="
 
     Private Function Started(name As String, com As String, ParamArray answers As Object()) As Form1
         If name <> "" Then

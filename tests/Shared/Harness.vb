@@ -113,7 +113,7 @@ Public Class ScalePort
 
     Public Sub Send(text As String)
         Using s As New FileStream(Name & ".scale", FileMode.Open, FileAccess.Write)
-            Dim bytes = System.Text.Encoding.ASCII.GetBytes(text)
+            Dim bytes = System.Text.Encoding.GetEncoding(28591).GetBytes(text)
             s.Write(bytes, 0, bytes.Length)
         End Using
         Threading.Thread.Sleep(100)
