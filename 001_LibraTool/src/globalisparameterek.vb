@@ -793,7 +793,7 @@ Module GlobalisParameterek
 
                 ' Várjuk meg, hogy a folyamat lefusson és leálljon
                 Await streamEndTask.Task
-                ' Végül kivárjuk a hibakimenetet is (ezt szükősszerűen szekvenciálisan érdemes)
+                ' Végül kivárjuk a hibakimenetet is
                 errorOut = Await errorTask
 
                 If proc.ExitCode <> 0 Then
