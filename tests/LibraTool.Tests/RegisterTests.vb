@@ -201,6 +201,25 @@ Public Class RegisterTests
         Assert.Equal({"Prvi"}, names())
     End Sub
 
+    ''' <summary>Each register write that the database refuses (here: its table is gone) is
+    ''' reported instead of passing for saved.</summary>
+    <Fact>
+    Public Sub RegisterWritesThatTheDatabaseRefusesAreReported()
+        FreshDatabase()
+        Sql("DROP TABLE libratool_settings.artikli, libratool_settings.partneri, libratool_settings.registracija, libratool_settings.osnovnipodaci")
+        Using d As New Dialogs()
+            Products.sendProduct(New String(16) {})
+            Products.updateProduct(New String(17) {})
+            Partneri.sendPartner(New String(3) {})
+            Partneri.updatePartner(New String(5) {})
+            Partneri.deletePartner("1")
+            Registration.sendRegistration({"SU-1"})
+            Registration.updateRegistration({"1", "SU-2"})
+            OsnovniPodaci_controller.sendComport("COM3")
+            Assert.Equal(8, d.Texts.Where(Function(t) t.EndsWith("doesn't exist")).Count())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SwitchingTabsClearsEveryTabsFieldsAndHighlightsItsButton()
         Dim f = Admin()
