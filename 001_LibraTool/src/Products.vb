@@ -12,7 +12,8 @@ Module Products
     ''' primesa, vlaga, temperature and hektolitar. Indexes 6 to 10 hold the upper limits for
     ''' aflatox, vlaga, primesa, temperatura and hektolitar. Index 11 is the category. Indexes 12 to
     ''' 16 hold the lower limits for aflatox, vlaga, primesa, hektolitar and temperatura. The lower
-    ''' limits put hektolitar before temperatura, unlike the upper ones.
+    ''' limits put hektolitar before temperatura, unlike the upper ones. The limits are text in this
+    ''' machine's culture, such as "14,5", and go to the database as numbers through ConvertToDouble.
     ''' </summary>
     Public Function sendProduct(queryData As String())
 
@@ -32,17 +33,17 @@ Module Products
                     command.Parameters.AddWithValue("@vlaga", queryData(3))
                     command.Parameters.AddWithValue("@temperature", queryData(4))
                     command.Parameters.AddWithValue("@hektolitar", queryData(5))
-                    command.Parameters.AddWithValue("@aflatoxcontrol", queryData(6))
-                    command.Parameters.AddWithValue("@vlagacontrol", queryData(7))
-                    command.Parameters.AddWithValue("@primesacontrol", queryData(8))
-                    command.Parameters.AddWithValue("@temperaturacontrol", queryData(9))
-                    command.Parameters.AddWithValue("@hektolitarcontrol", queryData(10))
+                    command.Parameters.AddWithValue("@aflatoxcontrol", ConvertToDouble(queryData(6)))
+                    command.Parameters.AddWithValue("@vlagacontrol", ConvertToDouble(queryData(7)))
+                    command.Parameters.AddWithValue("@primesacontrol", ConvertToDouble(queryData(8)))
+                    command.Parameters.AddWithValue("@temperaturacontrol", ConvertToDouble(queryData(9)))
+                    command.Parameters.AddWithValue("@hektolitarcontrol", ConvertToDouble(queryData(10)))
                     command.Parameters.AddWithValue("@productCategory", queryData(11))
-                    command.Parameters.AddWithValue("@aflatoxmincontrol", queryData(12))
-                    command.Parameters.AddWithValue("@vlagamincontrol", queryData(13))
-                    command.Parameters.AddWithValue("@primesamincontrol", queryData(14))
-                    command.Parameters.AddWithValue("@hektolitarmincontrol", queryData(15))
-                    command.Parameters.AddWithValue("@temperaturamincontrol", queryData(16))
+                    command.Parameters.AddWithValue("@aflatoxmincontrol", ConvertToDouble(queryData(12)))
+                    command.Parameters.AddWithValue("@vlagamincontrol", ConvertToDouble(queryData(13)))
+                    command.Parameters.AddWithValue("@primesamincontrol", ConvertToDouble(queryData(14)))
+                    command.Parameters.AddWithValue("@hektolitarmincontrol", ConvertToDouble(queryData(15)))
+                    command.Parameters.AddWithValue("@temperaturamincontrol", ConvertToDouble(queryData(16)))
                     command.ExecuteNonQuery()
 
                 End Using
@@ -73,17 +74,17 @@ Module Products
                     command.Parameters.AddWithValue("@vlaga", queryData(4))
                     command.Parameters.AddWithValue("@temperature", queryData(5))
                     command.Parameters.AddWithValue("@hektolitar", queryData(6))
-                    command.Parameters.AddWithValue("@aflatoxcontrol", queryData(7))
-                    command.Parameters.AddWithValue("@vlagacontrol", queryData(8))
-                    command.Parameters.AddWithValue("@primesacontrol", queryData(9))
-                    command.Parameters.AddWithValue("@temperaturacontrol", queryData(10))
-                    command.Parameters.AddWithValue("@hektolitarcontrol", queryData(11))
+                    command.Parameters.AddWithValue("@aflatoxcontrol", ConvertToDouble(queryData(7)))
+                    command.Parameters.AddWithValue("@vlagacontrol", ConvertToDouble(queryData(8)))
+                    command.Parameters.AddWithValue("@primesacontrol", ConvertToDouble(queryData(9)))
+                    command.Parameters.AddWithValue("@temperaturacontrol", ConvertToDouble(queryData(10)))
+                    command.Parameters.AddWithValue("@hektolitarcontrol", ConvertToDouble(queryData(11)))
                     command.Parameters.AddWithValue("@productCategory", queryData(12))
-                    command.Parameters.AddWithValue("@aflatoxmincontrol", queryData(13))
-                    command.Parameters.AddWithValue("@vlagamincontrol", queryData(14))
-                    command.Parameters.AddWithValue("@primesamincontrol", queryData(15))
-                    command.Parameters.AddWithValue("@hektolitarmincontrol", queryData(16))
-                    command.Parameters.AddWithValue("@temperaturamincontrol", queryData(17))
+                    command.Parameters.AddWithValue("@aflatoxmincontrol", ConvertToDouble(queryData(13)))
+                    command.Parameters.AddWithValue("@vlagamincontrol", ConvertToDouble(queryData(14)))
+                    command.Parameters.AddWithValue("@primesamincontrol", ConvertToDouble(queryData(15)))
+                    command.Parameters.AddWithValue("@hektolitarmincontrol", ConvertToDouble(queryData(16)))
+                    command.Parameters.AddWithValue("@temperaturamincontrol", ConvertToDouble(queryData(17)))
                     command.Parameters.AddWithValue("@id", queryData(0))
                     command.ExecuteNonQuery()
 

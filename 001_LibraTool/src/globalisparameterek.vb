@@ -290,7 +290,9 @@ Module GlobalisParameterek
                     command.Parameters.AddWithValue("@Registracija", queryData(2))
                     command.Parameters.AddWithValue("@Artikli", queryData(3))
                     command.Parameters.AddWithValue("@PrazanMerenje", queryData(4))
-                    command.Parameters.AddWithValue("@Brutto", queryData(5))
+                    ' Numbers come as text in this machine's culture, such as "16,5". ConvertToDouble
+                    ' reads either decimal mark, so the columns get the number and not the text.
+                    command.Parameters.AddWithValue("@Brutto", ConvertToDouble(queryData(5)))
                     command.Parameters.AddWithValue("@Netto", queryData(6))
                     ' Both timestamps come from this machine's clock at insert time, so slots 7
                     ' and 8 of queryData are never read.
@@ -299,26 +301,26 @@ Module GlobalisParameterek
                     command.Parameters.AddWithValue("@Zavrsen", queryData(9))
                     command.Parameters.AddWithValue("@Napomena", queryData(10))
                     command.Parameters.AddWithValue("@Operater", queryData(11))
-                    command.Parameters.AddWithValue("@Aflatox", queryData(12))
-                    command.Parameters.AddWithValue("@Primesa", queryData(13))
-                    command.Parameters.AddWithValue("@Vlaga", queryData(14))
-                    command.Parameters.AddWithValue("@Temperatura", queryData(15))
-                    command.Parameters.AddWithValue("@hektolitar", queryData(16))
-                    command.Parameters.AddWithValue("@tara", queryData(17))
-                    command.Parameters.AddWithValue("@AflatoxinControl", queryData(18))
-                    command.Parameters.AddWithValue("@VlagaControl", queryData(19))
-                    command.Parameters.AddWithValue("@PrimesaControl", queryData(20))
-                    command.Parameters.AddWithValue("@TemperaturaControl", queryData(21))
-                    command.Parameters.AddWithValue("@HektolitarControl", queryData(22))
-                    command.Parameters.AddWithValue("@aflatoxinmincontrol", queryData(23))
-                    command.Parameters.AddWithValue("@vlagamincontrol", queryData(24))
-                    command.Parameters.AddWithValue("@primesamincontrol", queryData(25))
+                    command.Parameters.AddWithValue("@Aflatox", ConvertToDouble(queryData(12)))
+                    command.Parameters.AddWithValue("@Primesa", ConvertToDouble(queryData(13)))
+                    command.Parameters.AddWithValue("@Vlaga", ConvertToDouble(queryData(14)))
+                    command.Parameters.AddWithValue("@Temperatura", ConvertToDouble(queryData(15)))
+                    command.Parameters.AddWithValue("@hektolitar", ConvertToDouble(queryData(16)))
+                    command.Parameters.AddWithValue("@tara", ConvertToDouble(queryData(17)))
+                    command.Parameters.AddWithValue("@AflatoxinControl", ConvertToDouble(queryData(18)))
+                    command.Parameters.AddWithValue("@VlagaControl", ConvertToDouble(queryData(19)))
+                    command.Parameters.AddWithValue("@PrimesaControl", ConvertToDouble(queryData(20)))
+                    command.Parameters.AddWithValue("@TemperaturaControl", ConvertToDouble(queryData(21)))
+                    command.Parameters.AddWithValue("@HektolitarControl", ConvertToDouble(queryData(22)))
+                    command.Parameters.AddWithValue("@aflatoxinmincontrol", ConvertToDouble(queryData(23)))
+                    command.Parameters.AddWithValue("@vlagamincontrol", ConvertToDouble(queryData(24)))
+                    command.Parameters.AddWithValue("@primesamincontrol", ConvertToDouble(queryData(25)))
                     ' The array slots are mapped by parameter name, so slot 26 feeds
                     ' hektolitarmincontrol and slot 27 feeds temperaturamincontrol. That is the
                     ' reverse of their order in the column list above, and callers must fill the
                     ' array in this order.
-                    command.Parameters.AddWithValue("@hektolitarmincontrol", queryData(26))
-                    command.Parameters.AddWithValue("@temperaturamincontrol", queryData(27))
+                    command.Parameters.AddWithValue("@hektolitarmincontrol", ConvertToDouble(queryData(26)))
+                    command.Parameters.AddWithValue("@temperaturamincontrol", ConvertToDouble(queryData(27)))
                     command.Parameters.AddWithValue("@prodaje", queryData(28))
                     command.Parameters.AddWithValue("@otkup", queryData(29))
                     command.Parameters.AddWithValue("@lager", queryData(30))

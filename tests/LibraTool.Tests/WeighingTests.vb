@@ -99,6 +99,38 @@ Public Class WeighingTests
     End Sub
 
     <Fact>
+    Public Sub OnACommaDecimalMachineLimitsReadingsAndWeightKeepTheirFractions()
+        ' A Serbian machine writes its numbers as "14,5", which the database does not take as text.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("sr-Latn-RS")
+        Try
+            Dim f = Weighbridge()
+            Using d As New Dialogs()
+                f.btnToProductsTab.PerformClick()
+                f.tbNewProductName.Text = "Jecam"
+                f.cbVlaga.Checked = True
+                f.tbVlagaControl.Text = "14,5"
+                f.btnUploadProduct.PerformClick()
+                f.adgProducts.CurrentCell = f.adgProducts.Rows(2).Cells(1)
+                CallPrivate(f, "adgProducts_CellDoubleClick", f.adgProducts, New DataGridViewCellEventArgs(1, 2))
+                f.tbMinVlagaControl.Text = "12.5"
+                f.btnUpdateProduct.PerformClick()
+                f.btnToMeasureTab.PerformClick()
+                FillMeasure(f, "Jecam")
+                f.tbVlaga.Text = "16.5"
+                CallPrivate(f.tbVlaga, "OnLeave", EventArgs.Empty)
+                Weigh(20000.5)
+                f.btnSendWeightData.PerformClick()
+                Assert.Empty(d.Texts)
+            End Using
+            Dim m = Row("SELECT * FROM merenje")
+            Assert.Equal(New Object() {20000.5, 16.5, 14.5, 12.5}, New Object() {m("Brutto"), m("Vlaga"), m("vlagacontrol"), m("vlagamincontrol")})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheFirstWeighingRefusesAMissingTypeAZeroWeightAndUnknownNames()
         Dim f = Weighbridge()
         For Each rb In {f.rbOtkup, f.rbProdaja, f.rbLager, f.rbKupovina, f.rbUsluzno}
