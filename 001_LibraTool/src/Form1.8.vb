@@ -491,8 +491,9 @@ Partial Public Class Form1
                 If pin = "0000" Then
                     Dim newPin As String = InputBox("Molim vas promenite sifra za ulogovanje", "Promena", "")
                     ' InputBox returns an empty string on Cancel, so cancelling and entering a
-                    ' blank both set ZatvarajAplikacija instead of saving.
-                    If String.IsNullOrWhiteSpace(newPin) Then
+                    ' blank both set ZatvarajAplikacija instead of saving. So does a PIN that is not
+                    ' all digits, which the login would never accept.
+                    If String.IsNullOrWhiteSpace(newPin) OrElse Not newPin.All(Function(ch) ch >= "0"c AndAlso ch <= "9"c) Then
                         ZatvarajAplikacija = True
                     Else
                         ' A second connection is needed because the reader on conn is still open,

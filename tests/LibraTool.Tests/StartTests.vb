@@ -99,13 +99,16 @@ Public Class StartTests
 
     <Fact>
     Public Sub LeavingThePinAtZeroClosesTheProgram()
-        FreshDatabase()
-        Dim closed = False
-        AddHandler Forms.Form1.FormClosed, Sub() closed = True
-        LogIn("0000", New Object() {Nothing})
-        TakeQuitMessage()
-        Assert.True(closed)
-        Assert.Equal("0000", Sql("SELECT pin FROM libratool_settings.users WHERE id = 1").Rows(0)(0))
+        ' A new PIN that is not all digits could never log in, so it is not saved either.
+        For Each answer In {Nothing, "12ab"}
+            FreshDatabase()
+            Dim closed = False
+            AddHandler Forms.Form1.FormClosed, Sub() closed = True
+            LogIn("0000", New Object() {answer})
+            TakeQuitMessage()
+            Assert.True(closed)
+            Assert.Equal("0000", Sql("SELECT pin FROM libratool_settings.users WHERE id = 1").Rows(0)(0))
+        Next
     End Sub
 
     <Fact>
