@@ -57,6 +57,9 @@ Public Class GAC2100Reader
                 buffer = ""
             End If
         Catch ex As Exception
+            ' A failed read or handler drops the partial printout and shows the error.
+            buffer = ""
+            MsgBox("Vlagometar - " & ex.Message)
         End Try
     End Sub
 
