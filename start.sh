@@ -17,7 +17,7 @@ case "${1:-}" in
   monitoringvaga)
     "$root/stubs/serial/scale.sh" 3 3 12340 &
     trap 'kill $! 2>/dev/null' EXIT
-    LD_PRELOAD="$root/stubs/serial/bin/modemlines.so" MONO_IOMAP=all mono "$root/002_MonitoringVaga/src/bin/Debug/net48/MonitoringVaga.exe" ;;
+    LD_PRELOAD="$root/stubs/serial/bin/modemlines.so" MONO_IOMAP=all mono "$root/MonitoringVaga/bin/Debug/net48/MonitoringVaga.exe" ;;
   libratool)
     MONO_IOMAP=all mono "$root/001_LibraTool/src/bin/Debug/net48/LibraTool.exe" ;;
   *) echo "usage: $0 monitoringvaga|libratool" >&2; exit 2 ;;
