@@ -12,12 +12,12 @@ Public Class Form1
         Call ActivateLicense()
         labelPanel.Text = "▼▼▼"
         Me.Height = 359
-        LoadFrotn()
+        LoadFront()
 
         txtlicenc.Text = Mid(GetSetting("MonitoringVaga", "Security", "Serial", ""), 1, 20)
     End Sub
 
-    Private Sub LoadFrotn()
+    Private Sub LoadFront()
         Call Adatbazis()
 
         ComboBoxServer.Items.Add(New DictionaryEntry("BriteRa", 1))
@@ -32,10 +32,10 @@ Public Class Form1
         txtCOM.Text = GetSetting("MonitoringVaga", "Settings", "COM", "")
         ComPort = COM
 
-        Dim FoundComboBoxServer = CType(ComboBoxServer.Items.OfType(Of DictionaryEntry) _
+        Dim FoundComboBoxServer = ComboBoxServer.Items.OfType(Of DictionaryEntry) _
     .FirstOrDefault(Function(entry As DictionaryEntry)
                         Return CInt(entry.Value) = IDServer
-                    End Function), DictionaryEntry)
+                    End Function)
         If FoundComboBoxServer.Key IsNot Nothing Then
             ComboBoxServer.SelectedItem = FoundComboBoxServer
         End If
@@ -58,12 +58,12 @@ Public Class Form1
                 Dim cmdVagaName As MySqlCommand = New MySqlCommand(SQLselectVagaName, connSQL)
                 Dim readVagaName As MySqlDataReader = cmdVagaName.ExecuteReader()
 
-                Dim VagaName As Integer = 0
-                Dim VagaNazivName As String = ""
+                Dim VagaID As Integer = 0
+                Dim VagaNaziv As String = ""
                 While readVagaName.Read()
-                    VagaName = readVagaName.GetInt32(0)
-                    VagaNazivName = readVagaName.GetString(1)
-                    ComboBoxVaga.Items.Add(New DictionaryEntry(VagaNazivName, VagaName))
+                    VagaID = readVagaName.GetInt32(0)
+                    VagaNaziv = readVagaName.GetString(1)
+                    ComboBoxVaga.Items.Add(New DictionaryEntry(VagaNaziv, VagaID))
                 End While
             End Using
         ElseIf IDServer = 2 Then
@@ -75,12 +75,12 @@ Public Class Form1
                 Dim cmdVagaName As MySqlCommand = New MySqlCommand(SQLselectVagaName, connSQL)
                 Dim readVagaName As MySqlDataReader = cmdVagaName.ExecuteReader()
 
-                Dim VagaName As Integer = 0
-                Dim VagaNazivName As String = ""
+                Dim VagaID As Integer = 0
+                Dim VagaNaziv As String = ""
                 While readVagaName.Read()
-                    VagaName = readVagaName.GetInt32(0)
-                    VagaNazivName = readVagaName.GetString(1)
-                    ComboBoxVaga.Items.Add(New DictionaryEntry(VagaNazivName, VagaName))
+                    VagaID = readVagaName.GetInt32(0)
+                    VagaNaziv = readVagaName.GetString(1)
+                    ComboBoxVaga.Items.Add(New DictionaryEntry(VagaNaziv, VagaID))
                 End While
             End Using
         End If
@@ -90,10 +90,10 @@ Public Class Form1
 
         Call LoadData()
 
-        Dim FoundComboBoxVaga = CType(ComboBoxVaga.Items.OfType(Of DictionaryEntry) _
+        Dim FoundComboBoxVaga = ComboBoxVaga.Items.OfType(Of DictionaryEntry) _
     .FirstOrDefault(Function(entry As DictionaryEntry)
                         Return CInt(entry.Value) = IDVaga
-                    End Function), DictionaryEntry)
+                    End Function)
         If FoundComboBoxVaga.Key IsNot Nothing Then
             ComboBoxVaga.SelectedItem = FoundComboBoxVaga
         End If
@@ -166,12 +166,11 @@ Public Class Form1
                 Dim ByteTomb(500) As Byte
 
                 If SerialPort1.BytesToRead > 0 Then
-                    Dim data As String
                     Do While SerialPort1.BytesToRead > 0
                         i += 1
                         ByteTomb(i) = SerialPort1.ReadByte
                         If i > 100 Then
-                            data = SerialPort1.ReadExisting
+                            SerialPort1.ReadExisting()
                             Exit Do
                         End If
                     Loop
@@ -555,7 +554,7 @@ Public Class Form1
 
     End Function
 
-    Public Sub KerdfelA12esMerlegt()
+    Public Sub KerdfelA12esMerleget()
         If Not SerialPort1.IsOpen Then Exit Sub
         Dim buffer(30) As Byte
         buffer(1) = 81 + 48
@@ -611,7 +610,7 @@ Public Class Form1
             Data(3) = 87
             SerialPort1.Write(Data, 2, 1)
         Else
-            If Komunikacija = 12 Then KerdfelA12esMerlegt()
+            If Komunikacija = 12 Then KerdfelA12esMerleget()
 
             If SerialPort1.IsOpen Then
                 Dim data(SerialPort1.BytesToRead - 1) As Byte
@@ -620,18 +619,16 @@ Public Class Form1
                 Dim suly As Double = MerlegAdatFeldolgozas(data, Komunikacija)
 
                 LabelTezina.Text = Format(suly, "### ##0.00") & " kg "
-                Dim ValueT As Double = 0
-                Dim TomegKulonbseg As Double = suly
                 Try
-                    If TomegKulonbseg <> ElozoSuly Then
-                        ElozoSuly = TomegKulonbseg
+                    If suly <> ElozoSuly Then
+                        ElozoSuly = suly
 
                         Using insertconn As New MySqlConnection(GetConnectionString("", IDServer))
                             insertconn.Open()
                             Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
                             Dim cmd As New MySqlCommand(query, insertconn)
                             cmd.Parameters.AddWithValue("@Vreme", Now())
-                            cmd.Parameters.AddWithValue("@Tezina", TomegKulonbseg)
+                            cmd.Parameters.AddWithValue("@Tezina", suly)
                             cmd.Parameters.AddWithValue("@TipVaga", IDVaga)
                             cmd.Parameters.AddWithValue("@Status", 0)
                             cmd.ExecuteNonQuery()
@@ -656,9 +653,7 @@ Public Class Form1
                 Exit Sub
             End If
 
-            Dim Len As Integer = SerialPort1.BytesToRead
-
-            Dim data(Len - 1) As Byte
+            Dim data(SerialPort1.BytesToRead - 1) As Byte
             SerialPort1.Read(data, 0, data.Length)
 
             Dim suly As Double = MerlegAdatFeldolgozas(data, Komunikacija)
@@ -666,13 +661,8 @@ Public Class Form1
             Me.BeginInvoke(Sub()
                                LabelTezina.Text = Format(suly, "### ##0.00") & " kg RAW"
 
-                               Dim TomegKulonbseg As Double = suly
-                               If TomegKulonbseg <> ElozoSuly Then
-                                   ElozoSuly = TomegKulonbseg
-
-                                   If TomegKulonbseg = 0 Then
-
-                                   End If
+                               If suly <> ElozoSuly Then
+                                   ElozoSuly = suly
 
                                    ' This runs on the UI thread, outside the handler's Try.
                                    Try
@@ -681,7 +671,7 @@ Public Class Form1
                                            Dim query As String = "INSERT INTO LogVaga (Vreme, Tezina, TipVaga, Status) VALUES (@Vreme, @Tezina, @TipVaga, @Status)"
                                            Dim cmd As New MySqlCommand(query, insertconn)
                                            cmd.Parameters.AddWithValue("@Vreme", Now())
-                                           cmd.Parameters.AddWithValue("@Tezina", TomegKulonbseg)
+                                           cmd.Parameters.AddWithValue("@Tezina", suly)
                                            cmd.Parameters.AddWithValue("@TipVaga", IDVaga)
                                            cmd.Parameters.AddWithValue("@Status", 0)
                                            cmd.ExecuteNonQuery()
@@ -745,12 +735,12 @@ Public Class Form1
                 Dim cmdVagaName As MySqlCommand = New MySqlCommand(SQLselectVagaName, connSQL)
                 Dim readVagaName As MySqlDataReader = cmdVagaName.ExecuteReader()
 
-                Dim VagaName As Integer = 0
-                Dim VagaNazivName As String = ""
+                Dim VagaID As Integer = 0
+                Dim VagaNaziv As String = ""
                 While readVagaName.Read()
-                    VagaName = readVagaName.GetInt32(0)
-                    VagaNazivName = readVagaName.GetString(1)
-                    ComboBoxVaga.Items.Add(New DictionaryEntry(VagaNazivName, VagaName))
+                    VagaID = readVagaName.GetInt32(0)
+                    VagaNaziv = readVagaName.GetString(1)
+                    ComboBoxVaga.Items.Add(New DictionaryEntry(VagaNaziv, VagaID))
                 End While
             End Using
         Catch ex As Exception
@@ -796,10 +786,10 @@ Public Class Form1
     Public Sub RegisterTaskInScheduler()
         Try
             Dim exePath As String = Application.ExecutablePath
-            Dim xmlArgs As String = $"/Create /TN ""MonitoringVaga_Launcher"" /TR ""\""{exePath}\"""" /SC MINUTE /MO 5 /RL HIGHEST /F"
+            Dim taskArgs As String = $"/Create /TN ""MonitoringVaga_Launcher"" /TR ""\""{exePath}\"""" /SC MINUTE /MO 5 /RL HIGHEST /F"
             Dim psi As New ProcessStartInfo()
             psi.FileName = "schtasks.exe"
-            psi.Arguments = xmlArgs
+            psi.Arguments = taskArgs
             psi.WindowStyle = ProcessWindowStyle.Hidden
             psi.CreateNoWindow = True
             psi.UseShellExecute = True

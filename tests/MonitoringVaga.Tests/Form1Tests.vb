@@ -1,6 +1,6 @@
 Imports MonitoringVaga
 
-' MonitoringVaga's jobs, behind the licence check: the tests call LoadFrotn and the handlers as the
+' MonitoringVaga's jobs, behind the licence check: the tests call LoadFront and the handlers as the
 ' form does, against the database stand-in and the serial stand-in.
 <Collection("MonitoringVaga")>
 Public Class Form1Tests
@@ -23,7 +23,7 @@ Public Class Form1Tests
 
     Private Function Loaded() As Form1
         Dim f As New Form1
-        CallPrivate(f, "LoadFrotn")
+        CallPrivate(f, "LoadFront")
         Return f
     End Function
 
@@ -71,7 +71,7 @@ Public Class Form1Tests
     Public Sub AnUnreachableServerIsReported()
         Save("127.0.0.1", "3399", 1, "7", 1)
         Using d As New Dialogs(), f As New Form1
-            CallPrivate(f, "LoadFrotn")
+            CallPrivate(f, "LoadFront")
             Assert.Equal({"Ne mogu da povezem sa serverom!"}, d.Texts)
             Assert.Equal(0, f.ComboBoxVaga.Items.Count)
         End Using
