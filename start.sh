@@ -19,6 +19,6 @@ case "${1:-}" in
     trap 'kill $! 2>/dev/null' EXIT
     LD_PRELOAD="$root/stubs/serial/bin/modemlines.so" MONO_IOMAP=all mono "$root/MonitoringVaga/bin/Debug/net48/MonitoringVaga.exe" ;;
   libratool)
-    MONO_IOMAP=all mono "$root/001_LibraTool/src/bin/Debug/net48/LibraTool.exe" ;;
+    MONO_IOMAP=all mono "$root/LibraTool/bin/Debug/net48/LibraTool.exe" ;;
   *) echo "usage: $0 monitoringvaga|libratool" >&2; exit 2 ;;
 esac

@@ -1,4 +1,4 @@
-' Stand-in for Guna.UI2.WinForms, written from this project's callers (001_LibraTool) with only the
+' Stand-in for Guna.UI2.WinForms, written from this project's callers (LibraTool) with only the
 ' members they use. Cosmetic settings (radius, borders, shadows, animation, state colours) are only stored.
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
