@@ -794,10 +794,10 @@ Partial Class Form1
         adgLockedMeasureHistory.AllowUserToDeleteRows = False
         adgLockedMeasureHistory.AllowUserToResizeColumns = False
         adgLockedMeasureHistory.AllowUserToResizeRows = False
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
+        InitializeMeasureTab()
+        InitializeProductLimitsAndSimulation()
+        InitializeProductsAndPartnersTabs()
+        InitializeDriversRegistrationsAndPrintTabs()
     End Sub
 
 End Class

@@ -5,7 +5,7 @@ Partial Class Form1
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeProductLimitsAndSimulation()
         slbLicensePlate.ForeColor = System.Drawing.Color.White
         slbLicensePlate.Location = New System.Drawing.Point(211, 43)
         slbLicensePlate.Name = "slbLicensePlate"
