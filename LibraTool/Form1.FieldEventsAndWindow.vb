@@ -516,7 +516,7 @@ Partial Public Class Form1
         If ZatvarajAplikacija Then Me.Close()
     End Sub
 
-    Private Sub OnMeresErkezett(eredmeny As NedvettsegEredmeny) Handles nedvesselgMero.MeresErkezett
+    Private Sub OnMeresErkezett(eredmeny As NedvessegEredmeny) Handles nedvessegMero.MeresErkezett
         ' Meter results can arrive on a non-UI thread. Invoke marshals the update onto the UI
         ' thread and blocks until it finishes.
         If Me.InvokeRequired Then
@@ -526,10 +526,10 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub FrissitGUI(eredmeny As NedvettsegEredmeny)
+    Private Sub FrissitGUI(eredmeny As NedvessegEredmeny)
         ' Readings are shown with one decimal in the current culture, so 14.26 becomes "14.3".
         ' Impurity is not filled from the meter.
-        tbVlaga.Text = eredmeny.Nedvettseg.ToString("F1")
+        tbVlaga.Text = eredmeny.Nedvesseg.ToString("F1")
         tbHektolitar.Text = eredmeny.Hektolitersuly.ToString("F1")
         tbTemperatura.Text = eredmeny.Homerseklet.ToString("F1")
     End Sub
@@ -537,8 +537,8 @@ Partial Public Class Form1
     Private Sub FormMeres_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The meter is stopped on close so it raises no more events into a form that is being
         ' disposed.
-        If nedvesselgMero IsNot Nothing Then
-            nedvesselgMero.Leallitas()
+        If nedvessegMero IsNot Nothing Then
+            nedvessegMero.Leallitas()
         End If
     End Sub
 

@@ -19,7 +19,7 @@ Partial Public Class Form1
     Dim backgroundColor As Color = ColorTranslator.FromHtml(backgroundColorHex)
 
     Dim DatabaseControl As New DatabaseControl
-    Private WithEvents nedvesselgMero As INedvesselgMero
+    Private WithEvents nedvessegMero As INedvessegMero
     Dim LeftPanelOpened = False
     Dim RightPanelOpened = True
     Public lockMerenje = False
@@ -191,17 +191,17 @@ Partial Public Class Form1
         End Try
 
         ' With no meter configured, or with an unknown name, no reader is created and
-        ' nedvesselgMero stays Nothing.
+        ' nedvessegMero stays Nothing.
         If VlagometarName <> "" Then
             Try
                 If VlagometarName = "GAC 2100" Then
-                    nedvesselgMero = New GAC2100Reader()
+                    nedvessegMero = New GAC2100Reader()
                     ' Each meter model is opened at its own baud rate: 1200 for GAC 2100 and 9600
                     ' for GAC 2500.
-                    nedvesselgMero.Inditas("COM" & VlagometarCOM, 1200)
+                    nedvessegMero.Inditas("COM" & VlagometarCOM, 1200)
                 ElseIf VlagometarName = "GAC 2500" Then
-                    nedvesselgMero = New GAC2500Reader()
-                    nedvesselgMero.Inditas("COM" & VlagometarCOM, 9600)
+                    nedvessegMero = New GAC2500Reader()
+                    nedvessegMero.Inditas("COM" & VlagometarCOM, 9600)
                 End If
             Catch ex As Exception
                 ' A meter that fails to start is only reported. The form keeps loading without

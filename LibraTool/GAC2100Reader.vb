@@ -1,22 +1,19 @@
 Imports System.IO.Ports
 Imports System.Text.RegularExpressions
 
-' ==========================================================================
-'  FILE: Komponensek/BarkodReader/GAC2100Reader.vb
-' ==========================================================================
 Public Class GAC2100Reader
-    Implements INedvesselgMero
+    Implements INedvessegMero
 
     Private WithEvents serialPort As New SerialPort()
     Private buffer As String = ""
 
-    Public Event MeresErkezett As INedvesselgMero.MeresErkezettEventHandler Implements INedvesselgMero.MeresErkezett
+    Public Event MeresErkezett As INedvessegMero.MeresErkezettEventHandler Implements INedvessegMero.MeresErkezett
 
     ''' <summary>
     ''' An open port is closed first, so calling again reopens with new settings; 8 data bits, no
     ''' parity, one stop bit.
     ''' </summary>
-    Public Sub Inditas(portNev As String, Optional baudRate As Integer = 1200) Implements INedvesselgMero.Inditas
+    Public Sub Inditas(portNev As String, Optional baudRate As Integer = 1200) Implements INedvessegMero.Inditas
         If serialPort.IsOpen Then serialPort.Close()
         serialPort.PortName = portNev
         serialPort.BaudRate = baudRate
@@ -29,7 +26,7 @@ Public Class GAC2100Reader
         serialPort.Open()
     End Sub
 
-    Public Sub Leallitas() Implements INedvesselgMero.Leallitas
+    Public Sub Leallitas() Implements INedvessegMero.Leallitas
         If serialPort.IsOpen Then serialPort.Close()
     End Sub
 
@@ -44,11 +41,11 @@ Public Class GAC2100Reader
                 ' the rest of the printout.
                 System.Threading.Thread.Sleep(100)
                 buffer &= serialPort.ReadExisting()
-                Dim eredmeny As NedvettsegEredmeny = ParseGAC2100(buffer)
+                Dim eredmeny As NedvessegEredmeny = ParseGAC2100(buffer)
                 ' Cleared even when parsing returns Nothing, so one bad printout does not carry
                 ' into the next.
                 buffer = ""
-                If eredmeny IsNot Nothing AndAlso eredmeny.Nedvettseg > 0 Then
+                If eredmeny IsNot Nothing AndAlso eredmeny.Nedvesseg > 0 Then
                     RaiseEvent MeresErkezett(eredmeny)
                 End If
             ElseIf buffer.Length > 2000 Then
@@ -63,8 +60,8 @@ Public Class GAC2100Reader
         End Try
     End Sub
 
-    Friend Shared Function ParseGAC2100(rawData As String) As NedvettsegEredmeny
-        Dim eredmeny As New NedvettsegEredmeny()
+    Friend Shared Function ParseGAC2100(rawData As String) As NedvessegEredmeny
+        Dim eredmeny As New NedvessegEredmeny()
         eredmeny.MeroEszkozTipus = "GAC 2100"
         eredmeny.NyersSzoveg = rawData
 
@@ -81,7 +78,7 @@ Public Class GAC2100Reader
                 ' Itt cseréljük: "8,24" -> "8.24", így a Parse biztosan működni fog
                 Dim dotted As String = mNed.Groups("val").Value.Replace(",", ".")
                 ' If the parse fails, the value stays 0 and no event is raised.
-                Double.TryParse(dotted, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, eredmeny.Nedvettseg)
+                Double.TryParse(dotted, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, eredmeny.Nedvesseg)
             End If
 
             ' 2. Hektoliter súly

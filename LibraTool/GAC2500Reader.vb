@@ -1,18 +1,18 @@
 Imports System.IO.Ports
 
 Public Class GAC2500Reader
-    Implements INedvesselgMero
+    Implements INedvessegMero
 
     Private WithEvents serialPort As New SerialPort()
     Private buffer As String = ""
 
     ' Interfész eseményének megvalósítása (Implements kulcsszóval)
-    Public Event MeresErkezett As INedvesselgMero.MeresErkezettEventHandler Implements INedvesselgMero.MeresErkezett
+    Public Event MeresErkezett As INedvessegMero.MeresErkezettEventHandler Implements INedvessegMero.MeresErkezett
 
     ''' <summary>
     ''' An already open port is closed and reopened with these settings.
     ''' </summary>
-    Public Sub Inditas(portNev As String, Optional baudRate As Integer = 1200) Implements INedvesselgMero.Inditas
+    Public Sub Inditas(portNev As String, Optional baudRate As Integer = 1200) Implements INedvessegMero.Inditas
         If serialPort.IsOpen Then serialPort.Close()
         ' Only the default 1200 is replaced; any other rate passed in is used as given.
         If baudRate = 1200 Then baudRate = 9600 ' A 2500-as nem 1200-on megy, hanem 9600-on!!
@@ -28,7 +28,7 @@ Public Class GAC2500Reader
         serialPort.Open()
     End Sub
 
-    Public Sub Leallitas() Implements INedvesselgMero.Leallitas
+    Public Sub Leallitas() Implements INedvessegMero.Leallitas
         If serialPort.IsOpen Then serialPort.Close()
     End Sub
 
@@ -42,11 +42,11 @@ Public Class GAC2500Reader
                 System.Threading.Thread.Sleep(100)
                 buffer &= serialPort.ReadExisting()
 
-                Dim eredmeny As NedvettsegEredmeny = ParseGAC2500(buffer)
+                Dim eredmeny As NedvessegEredmeny = ParseGAC2500(buffer)
                 buffer = ""
 
                 ' Raised only when a positive moisture value was parsed.
-                If eredmeny IsNot Nothing AndAlso eredmeny.Nedvettseg > 0 Then
+                If eredmeny IsNot Nothing AndAlso eredmeny.Nedvesseg > 0 Then
                     RaiseEvent MeresErkezett(eredmeny)
                 End If
             ElseIf buffer.Length > 2000 Then
@@ -60,10 +60,10 @@ Public Class GAC2500Reader
         End Try
     End Sub
 
-    Private Function ParseGAC2500(rawData As String) As NedvettsegEredmeny
+    Private Function ParseGAC2500(rawData As String) As NedvessegEredmeny
 
         ' The 2500's printout is read as the 2100's.
-        Dim eredmeny As NedvettsegEredmeny = GAC2100Reader.ParseGAC2100(rawData)
+        Dim eredmeny As NedvessegEredmeny = GAC2100Reader.ParseGAC2100(rawData)
         eredmeny.MeroEszkozTipus = "GAC 2500"
 
         Return eredmeny

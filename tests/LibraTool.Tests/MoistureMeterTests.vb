@@ -50,7 +50,7 @@ Public Class MoistureMeterTests
     Public Sub APrintoutFillsMoistureHectolitreAndTemperatureUntilTheFormCloses(name As String, reader As Type, baud As Integer)
         Using port As New ScalePort(5)
             Dim f = Started(name, "5")
-            Dim meter = Member(f, "nedvesselgMero")
+            Dim meter = Member(f, "nedvessegMero")
             Assert.IsType(reader, meter)
             Dim serial As IO.Ports.SerialPort = Member(meter, "serialPort")
             Assert.Equal(baud, serial.BaudRate)
@@ -69,11 +69,11 @@ Public Class MoistureMeterTests
     Public Sub APrintoutWithoutMoistureChangesNothing()
         Using port As New ScalePort(5)
             Dim f = Started("GAC 2500", "5")
-            Dim meter = Member(f, "nedvesselgMero")
+            Dim meter = Member(f, "nedvessegMero")
             f.tbVlaga.Text = "9" : f.tbHektolitar.Text = "8" : f.tbTemperatura.Text = "7"
             Print(port, meter, Printout.Replace("14,26 %", "12 %"))
             Assert.Equal({"9", "8", "7"}, {f.tbVlaga.Text, f.tbHektolitar.Text, f.tbTemperatura.Text})
-            DirectCast(meter, INedvesselgMero).Leallitas()
+            DirectCast(meter, INedvessegMero).Leallitas()
         End Using
     End Sub
 
@@ -82,7 +82,7 @@ Public Class MoistureMeterTests
     <InlineData("", "")>
     Public Sub AnUnknownOrMissingMeterStartsNone(name As String, com As String)
         Dim f = Started(name, com)
-        Assert.Null(Member(f, "nedvesselgMero"))
+        Assert.Null(Member(f, "nedvessegMero"))
         Assert.Equal({"Promena"}, LastDialogs)
     End Sub
 

@@ -1,5 +1,5 @@
-Public Interface INedvesselgMero
-    Event MeresErkezett(eredmeny As NedvettsegEredmeny)
+Public Interface INedvessegMero
+    Event MeresErkezett(eredmeny As NedvessegEredmeny)
     ''' <summary>
     ''' baudRate is 1200 when omitted. Results arrive through MeresErkezett.
     ''' </summary>

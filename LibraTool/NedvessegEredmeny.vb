@@ -1,11 +1,11 @@
 Imports System.IO.Ports
 
-Public Class NedvettsegEredmeny
+Public Class NedvessegEredmeny
     Public Property NovenyNev As String = ""
     ''' <summary>
     ''' Stays 0 when no moisture is parsed; no event follows.
     ''' </summary>
-    Public Property Nedvettseg As Double = 0
+    Public Property Nedvesseg As Double = 0
     Public Property Hektolitersuly As Double = 0
     Public Property Homerseklet As Double = 0
     Public Property MeroEszkozTipus As String = ""
