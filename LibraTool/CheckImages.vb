@@ -100,7 +100,7 @@ Public Class CheckImages
 
 
     'Dodaj nov merenje
-    Public Sub Guna2Button2_Click(sender As Object, e As EventArgs) Handles btnSendMerenje.Click
+    Public Sub btnSendMerenje_Click(sender As Object, e As EventArgs) Handles btnSendMerenje.Click
 
 
         LoadingScreen()
@@ -153,7 +153,7 @@ Public Class CheckImages
 
     End Sub
 
-    Private Sub Guna2Button2_Click_1(sender As Object, e As EventArgs) Handles Guna2Button2.Click
+    Private Sub Guna2Button2_Click(sender As Object, e As EventArgs) Handles Guna2Button2.Click
 
         'Dispose kamere 
         For Each capture As Capture In cameraCaptures

@@ -74,7 +74,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub rbLager_CheckedChanged(sender As Object, e As EventArgs) Handles rbProdaja.CheckedChanged
+    Private Sub rbProdaja_CheckedChanged(sender As Object, e As EventArgs) Handles rbProdaja.CheckedChanged
         If rbProdaja.Checked = True Then
             rbOtkup.Checked = False
         End If
@@ -195,7 +195,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox2_Leave(sender As Object, e As EventArgs) Handles tbMPartner.Leave
+    Private Sub tbMPartner_Leave(sender As Object, e As EventArgs) Handles tbMPartner.Leave
         ' Tab indices used by tbMLeave are 2 for partners, 3 for drivers, 1 for products and 4 for
         ' registrations.
         tbMLeave(tbMPartner, tbNewPartner, 2, True)
@@ -207,7 +207,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox2_Leave_1(sender As Object, e As EventArgs) Handles tbMVozac.Leave
+    Private Sub tbMVozac_Leave(sender As Object, e As EventArgs) Handles tbMVozac.Leave
         tbMLeave(tbMVozac, tbNewDriver, 3, True)
     End Sub
 
@@ -218,7 +218,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TextBox3_Leave(sender As Object, e As EventArgs) Handles tbMProduct.Leave
+    Private Sub tbMProduct_Leave(sender As Object, e As EventArgs) Handles tbMProduct.Leave
         tbMLeave(tbMProduct, tbNewProductName, 1, True)
     End Sub
 
@@ -234,7 +234,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox4_Leave(sender As Object, e As EventArgs) Handles tbMRegistracija.Leave
+    Private Sub tbMRegistracija_Leave(sender As Object, e As EventArgs) Handles tbMRegistracija.Leave
         tbMLeave(tbMRegistracija, tbNewRegistration, 4, True)
     End Sub
 
@@ -413,11 +413,11 @@ Partial Public Class Form1
         ChangeWindowState(Me.Handle)
     End Sub
 
-    Private Sub Guna2ImageButton1_Click(sender As Object, e As EventArgs) Handles minimizeButton.Click
+    Private Sub minimizeButton_Click(sender As Object, e As EventArgs) Handles minimizeButton.Click
         MinimizeForm(Me.Handle)
     End Sub
 
-    Private Sub Guna2ImageButton1_MouseEnter(sender As Object, e As EventArgs) Handles minimizeButton.MouseEnter
+    Private Sub minimizeButton_MouseEnter(sender As Object, e As EventArgs) Handles minimizeButton.MouseEnter
         minimizeButton.BackColor = Color.FromArgb(70, 70, 70)
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class Form1
         exitButton.BackColor = Color.Transparent
     End Sub
 
-    Private Sub Guna2ImageButton1_MouseEnter_1(sender As Object, e As EventArgs) Handles settingsButton.MouseEnter
+    Private Sub settingsButton_MouseEnter(sender As Object, e As EventArgs) Handles settingsButton.MouseEnter
         settingsButton.BackColor = Color.FromArgb(70, 70, 70)
     End Sub
 

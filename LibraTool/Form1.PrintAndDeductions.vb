@@ -32,7 +32,7 @@ Partial Public Class Form1
         btnViewCameraImages.Enabled = True
     End Sub
 
-    Private Sub btnCloseDeleteEdit_Click(sender As Object, e As EventArgs) Handles btnCloseRegistrationEdit.Click
+    Private Sub btnCloseRegistrationEdit_Click(sender As Object, e As EventArgs) Handles btnCloseRegistrationEdit.Click
         ' An edit started from the measurement tab returns to the first tab and clears the plate
         ' copied there.
         If newDataFromMeasure Then

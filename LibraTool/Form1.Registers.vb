@@ -123,7 +123,7 @@ Partial Public Class Form1
         End If
     End Function
 
-    Private Sub btnUploadPartner_Click_1(sender As Object, e As EventArgs) Handles btnUploadPartner.Click
+    Private Sub btnUploadPartner_Click(sender As Object, e As EventArgs) Handles btnUploadPartner.Click
         ' Count on a String counts its characters, so this matches Length > 0. Whitespace-only
         ' names pass.
         If tbNewPartner.Text.Count > 0 Then
@@ -418,7 +418,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub btnUploadRegistration_Click_1(sender As Object, e As EventArgs) Handles btnUploadRegistration.Click
+    Private Sub btnUploadRegistration_Click(sender As Object, e As EventArgs) Handles btnUploadRegistration.Click
         globalUploadButton({tbNewRegistration.Text}, Sub(f) Registration.sendRegistration(f), adgRegistrations, tcMain, tbNewRegistration)
 
         ' Reload the grid so it shows the new row.

@@ -486,7 +486,7 @@ Partial Public Class Form1
         newDataFromMeasure = False
     End Sub
 
-    Private Sub btnToProductsTab_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles btnToProductsTab.Click
+    Private Sub btnToProductsTab_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnToProductsTab.Click
         tcMain.SelectTab(1)
         newDataFromMeasure = False
     End Sub
@@ -504,7 +504,7 @@ Partial Public Class Form1
         adgDrivers.DataSource = Drivers.getAllDrivers()
     End Sub
 
-    Private Sub btnToRegistrationTab_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnToRegistrationsTab.Click
+    Private Sub btnToRegistrationsTab_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnToRegistrationsTab.Click
         tcMain.SelectTab(4)
         newDataFromMeasure = False
         adgRegistrations.DataSource = Registration.getAllRegistration()

@@ -20,7 +20,7 @@ Public Class Login
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Guna2Button1.Click
+    Private Sub Guna2Button1_Click(sender As Object, e As EventArgs) Handles Guna2Button1.Click
         Dim SQLcommand As String
         'felhasználói adatok lekérdezése
         If My.Settings.user Is Nothing Then

@@ -9,7 +9,7 @@ Public Class SplashScreen
     ''' Runs on Shown so the splash is painted before the check starts. The awaits resume on the UI
     ''' thread, so controls are also set directly here.
     ''' </summary>
-    Private Async Sub frmSplash_Shown() Handles Me.Shown
+    Private Async Sub SplashScreen_Shown() Handles Me.Shown
         LabelStatus.Text = "Provera verzija..."
         Guna2ProgressBar1.Value = 5
         Await Task.Delay(500)

@@ -46,7 +46,7 @@ Public Class customComboBox
         End With
 
         AddHandler combo.SelectedIndexChanged, AddressOf Combo_SelectedIndexChanged
-        AddHandler MouseClick, AddressOf StyledComboBox_MouseClick
+        AddHandler MouseClick, AddressOf customComboBox_MouseClick
         AddHandler txtInput.KeyUp, AddressOf TxtInput_Keyup
 
         ' Hover is tracked on both the text box and the control surface, since the text box covers
@@ -121,7 +121,7 @@ Public Class customComboBox
         RaiseEvent CustomSelectedIndexChange(sender, e)
     End Sub
 
-    Private Sub StyledComboBox_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub customComboBox_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
         combo.DroppedDown = True
     End Sub
 

@@ -249,10 +249,10 @@ Public Class RegisterTests
     <Fact>
     Public Sub SavingOrClosingARegisterOpenedFromTheMeasureScreenReturnsThere()
         Dim f = Admin()
-        Dim registers = {({"tbMPartner", "TextBox2_Leave", "btnUploadPartner", "btnClosePartnerEdit", "partneri", "tbNewPartner"}),
-                         ({"tbMProduct", "TextBox3_Leave", "btnUploadProduct", "btnCloseEdit", "artikli", "tbNewProductName"}),
-                         ({"tbMVozac", "TextBox2_Leave_1", "btnUploadVozac", "btnCloseDriverEdit", "vozaci", "tbNewDriver"}),
-                         ({"tbMRegistracija", "TextBox4_Leave", "btnUploadRegistration", "btnCloseRegistrationEdit", "registracija", "tbNewRegistration"})}
+        Dim registers = {({"tbMPartner", "tbMPartner_Leave", "btnUploadPartner", "btnClosePartnerEdit", "partneri", "tbNewPartner"}),
+                         ({"tbMProduct", "tbMProduct_Leave", "btnUploadProduct", "btnCloseEdit", "artikli", "tbNewProductName"}),
+                         ({"tbMVozac", "tbMVozac_Leave", "btnUploadVozac", "btnCloseDriverEdit", "vozaci", "tbNewDriver"}),
+                         ({"tbMRegistracija", "tbMRegistracija_Leave", "btnUploadRegistration", "btnCloseRegistrationEdit", "registracija", "tbNewRegistration"})}
         For Each r In registers
             Dim field = CType(f.Controls.Find(r(0), True).Single(), TextBox)
             For Each button In {r(2), r(3)}

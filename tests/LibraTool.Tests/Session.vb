@@ -22,7 +22,7 @@ Friend Module Session
     Public Function LogIn(pin As String, ParamArray answers As Object()) As Form1
         Using d As New Dialogs(answers)
             Forms.Login.Guna2TextBox1.Text = pin
-            CallPrivate(Forms.Login, "Button1_Click", Forms.Login, EventArgs.Empty)
+            CallPrivate(Forms.Login, "Guna2Button1_Click", Forms.Login, EventArgs.Empty)
             Pump(300)
             LastDialogs = d.Texts
         End Using
