@@ -196,17 +196,17 @@ Public Class CheckImages
 
         For Each cameraName As String In My.Settings.CamerasArray
 
-            Dim camera_Name As String = cameraName
+            Dim cameraUrl As String = cameraName
 
             ' The entry's last character is the camera's ID; the rest is the capture URL.
-            camera_Name = camera_Name.Remove(camera_Name.Length - 1)
+            cameraUrl = cameraUrl.Remove(cameraUrl.Length - 1)
             Dim cameraTask As Task(Of Capture)
             Dim cameraCapture As Capture
 
             Try
 
                 'Timeout na 5 sekundi hehehehe
-                cameraTask = Task.Run(Function() New Capture(camera_Name))
+                cameraTask = Task.Run(Function() New Capture(cameraUrl))
                 Dim timeoutTask As Task = Task.Delay(5000)
 
                 ' On timeout the camera is skipped, and its box keeps whatever image it already
@@ -227,7 +227,7 @@ Public Class CheckImages
                     cameraCaptures.Add(cameraCapture)
 
                     ' Retrieve a color image from each camera
-                    Dim grayImage As Image(Of Bgr, Byte) = cameraCapture.QueryFrame().ToImage(Of Bgr, Byte)(False)
+                    Dim colorImage As Image(Of Bgr, Byte) = cameraCapture.QueryFrame().ToImage(Of Bgr, Byte)(False)
 
                     ' The counter also advances for cameras that failed or timed out, so each slot
                     ' matches the camera's position in CamerasArray. A fifth camera onward matches
@@ -237,22 +237,22 @@ Public Class CheckImages
                         Case 0
 
                             If ImageBox1.Image IsNot Nothing Then ImageBox1.Image.Dispose()
-                            ImageBox1.Image = grayImage
+                            ImageBox1.Image = colorImage
 
                         Case 1
 
                             If ImageBox2.Image IsNot Nothing Then ImageBox2.Image.Dispose()
-                            ImageBox2.Image = grayImage
+                            ImageBox2.Image = colorImage
 
                         Case 2
 
                             If ImageBox3.Image IsNot Nothing Then ImageBox3.Image.Dispose()
-                            ImageBox3.Image = grayImage
+                            ImageBox3.Image = colorImage
 
                         Case 3
 
                             If ImageBox4.Image IsNot Nothing Then ImageBox4.Image.Dispose()
-                            ImageBox4.Image = grayImage
+                            ImageBox4.Image = colorImage
                     End Select
 
                 Else

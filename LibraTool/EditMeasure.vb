@@ -10,7 +10,7 @@ Partial Public Class EditMeasure
     ''' duplicating data.
     ''' </summary>
     Private Sub getMeasures()
-        Dim connSettingsNormal As New MySqlConnection(GlobalisParameterek.connNormalDatabase)
+        Dim connNormal As New MySqlConnection(GlobalisParameterek.connNormalDatabase)
 
         With AdvancedDataGridView1
             .AutoGenerateColumns = False  ' Disable auto-generation of columns to manually create them
@@ -26,10 +26,10 @@ Partial Public Class EditMeasure
 
         Try
             ' Open the connection
-            connSettingsNormal.Open()
+            connNormal.Open()
 
             ' Create command and reader inside the try block
-            Dim cmdRead As New MySqlCommand(Merenje.allMeasureQueryString, connSettingsNormal)
+            Dim cmdRead As New MySqlCommand(Merenje.allMeasureQueryString, connNormal)
             Dim reader As MySqlDataReader = cmdRead.ExecuteReader()
 
             ' Read data and populate DataGridView
@@ -49,7 +49,7 @@ Partial Public Class EditMeasure
             MessageBox.Show("Hiba történt az adatok lekérésekor: " & ex.Message)
         Finally
             ' Close the connection inside the finally block to ensure it gets closed
-            connSettingsNormal.Close()
+            connNormal.Close()
         End Try
     End Sub
 

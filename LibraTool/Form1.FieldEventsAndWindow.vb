@@ -17,7 +17,7 @@ Partial Public Class Form1
         ' counts as 0.
         Dim Vlaga As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaVlaga.Text)
         Dim Primesa As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaPrimesa.Text)
-        Dim Hektolirar As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaHektolitar.Text)
+        Dim Hektolitar As Double = GlobalisParameterek.ConvertToDouble(tbSimulacijaHektolitar.Text)
 
         Dim VlagaControl As Double = GlobalisParameterek.ConvertToDouble(tbVlagaControl.Text)
         Dim MinVlagaControl As Double = GlobalisParameterek.ConvertToDouble(tbMinVlagaControl.Text)
@@ -50,7 +50,7 @@ Partial Public Class Form1
         ' results back from GlobalisParameterek.
         vlagaCalculation(VlagaControl, Vlaga, 10000, MinVlagaControl, product)
         primesaCalculation(PrimesaControl, Primesa, 10000, product, MinPrimesaControl)
-        HektolitarCalculation(HektoControl, Hektolirar, MinHektoControl, product, 10000)
+        HektolitarCalculation(HektoControl, Hektolitar, MinHektoControl, product, 10000)
 
         ' These fields hold whatever the last calculation call stored, so reordering or removing a
         ' call above leaves stale values here.
@@ -179,13 +179,13 @@ Partial Public Class Form1
     ''' copies the text there, so a new entry can be made. The newDataFromMeasure flag marks that
     ''' the switch came from the measure screen.
     ''' </summary>
-    Public Function tbMLeave(ByVal textbox As TextBox, ByVal outterTextBox As Guna.UI2.WinForms.Guna2TextBox, ByVal tcIndex As Integer, ByVal isNewFromMeasure As Boolean)
+    Public Function tbMLeave(ByVal textbox As TextBox, ByVal outerTextBox As Guna.UI2.WinForms.Guna2TextBox, ByVal tcIndex As Integer, ByVal isNewFromMeasure As Boolean)
         Dim selectedId = GlobalisParameterek.GetSelectedIdFromTextBox(textbox)
         ' Empty text never triggers the switch, so leaving a blank field stays on the current tab.
         If String.IsNullOrEmpty(selectedId) AndAlso textbox.Text.Length > 0 Then
             GlobalisParameterek.newDataFromMeasure = isNewFromMeasure
             tcMain.SelectTab(tcIndex)
-            outterTextBox.Text = textbox.Text
+            outerTextBox.Text = textbox.Text
         End If
     End Function
 

@@ -186,16 +186,16 @@ Partial Public Class Form1
 
                         sqlConnection.Open()
 
-                        Dim sqlLampice As String = "SELECT kamere.ConnectionUrl FROM kamere"
-                        Dim sqlCommand As MySqlCommand = New MySqlCommand(sqlLampice, sqlConnection)
+                        Dim sqlKamere As String = "SELECT kamere.ConnectionUrl FROM kamere"
+                        Dim sqlCommand As MySqlCommand = New MySqlCommand(sqlKamere, sqlConnection)
 
-                        Dim readerLampice As MySqlDataReader = sqlCommand.ExecuteReader
-                        Dim lampaKolicinaLen = ""
+                        Dim readerKamere As MySqlDataReader = sqlCommand.ExecuteReader
+                        Dim kameraUrl = ""
                         ' One kamere row with a non-empty ConnectionUrl is enough to route the
                         ' weighing through the camera check.
-                        While readerLampice.Read
-                            lampaKolicinaLen = readerLampice.GetString(0)
-                            If Len(lampaKolicinaLen) > 0 Then
+                        While readerKamere.Read
+                            kameraUrl = readerKamere.GetString(0)
+                            If Len(kameraUrl) > 0 Then
                                 isCameraSet = True
                             End If
                         End While
@@ -231,14 +231,14 @@ Partial Public Class Form1
 
                 sqlConnection.Open()
 
-                Dim sqlLampice As String = "SELECT kamere.ConnectionUrl FROM kamere"
-                Dim sqlCommand As MySqlCommand = New MySqlCommand(sqlLampice, sqlConnection)
+                Dim sqlKamere As String = "SELECT kamere.ConnectionUrl FROM kamere"
+                Dim sqlCommand As MySqlCommand = New MySqlCommand(sqlKamere, sqlConnection)
 
-                Dim readerLampice As MySqlDataReader = sqlCommand.ExecuteReader
-                Dim lampaKolicinaLen = ""
-                While readerLampice.Read
-                    lampaKolicinaLen = readerLampice.GetString(0)
-                    If Len(lampaKolicinaLen) > 0 Then
+                Dim readerKamere As MySqlDataReader = sqlCommand.ExecuteReader
+                Dim kameraUrl = ""
+                While readerKamere.Read
+                    kameraUrl = readerKamere.GetString(0)
+                    If Len(kameraUrl) > 0 Then
                         isCameraSet = True
                     End If
                 End While
@@ -395,14 +395,14 @@ Partial Public Class Form1
 
             sqlConnection.Open()
 
-            Dim sqlLampice As String = "SELECT kamere.ConnectionUrl FROM kamere"
-            Dim sqlCommand As MySqlCommand = New MySqlCommand(sqlLampice, sqlConnection)
+            Dim sqlKamere As String = "SELECT kamere.ConnectionUrl FROM kamere"
+            Dim sqlCommand As MySqlCommand = New MySqlCommand(sqlKamere, sqlConnection)
 
-            Dim readerLampice As MySqlDataReader = sqlCommand.ExecuteReader
-            Dim lampaKolicinaLen = ""
-            While readerLampice.Read
-                lampaKolicinaLen = readerLampice.GetString(0)
-                If Len(lampaKolicinaLen) > 0 Then
+            Dim readerKamere As MySqlDataReader = sqlCommand.ExecuteReader
+            Dim kameraUrl = ""
+            While readerKamere.Read
+                kameraUrl = readerKamere.GetString(0)
+                If Len(kameraUrl) > 0 Then
                     isCameraSet = True
                 End If
             End While

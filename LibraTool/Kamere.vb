@@ -83,7 +83,7 @@ Module Kamere
         ImageShow.tlImages.AutoScroll = False
 
 
-        Dim aktualisKamerasingle = 0
+        Dim aktualisKamera = 0
         Dim aktualisKameraSor = 0
         Dim aktualisKameraOszlop = 0
 
@@ -104,23 +104,23 @@ Module Kamere
                 imageBox.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
                 ' Placement follows list order: 0 top left, 1 top right, 2 bottom left, 3 bottom
                 ' right; other entries get no box.
-                If aktualisKamerasingle = 0 Then
+                If aktualisKamera = 0 Then
 
                     ImageShow.ImageBox1.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
-                ElseIf aktualisKamerasingle = 1 Then
+                ElseIf aktualisKamera = 1 Then
                     ImageShow.ImageBox2.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
 
-                ElseIf aktualisKamerasingle = 2 Then
+                ElseIf aktualisKamera = 2 Then
 
                     ImageShow.ImageBox3.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
 
-                ElseIf aktualisKamerasingle = 3 Then
+                ElseIf aktualisKamera = 3 Then
                     ImageShow.ImageBox4.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
 
                 End If
 
 
-                aktualisKamerasingle = aktualisKamerasingle + 1
+                aktualisKamera = aktualisKamera + 1
 
             End Using
 
@@ -129,13 +129,13 @@ Module Kamere
         Next
     End Function
     Function sendImagesToDB(merenjeID As Integer)
-        Dim connSettingsDatabase As MySqlConnection = New MySqlConnection(connNormalDatabase)
+        Dim conn As MySqlConnection = New MySqlConnection(connNormalDatabase)
         Dim insertQuery As String = "INSERT INTO merenjeslike (ImageFile, MerenjeId, CameraID) VALUES (@ImageFile, @MerenjeId, @CameraID)"
 
         ' A connection failure here reaches the caller. A camera without a picture or a failed
         ' insert is reported, and the other cameras are still stored; a camera list that was never
         ' saved stores nothing.
-        connSettingsDatabase.Open()
+        conn.Open()
         Try
             For Each kamera In My.Settings.CamerasArray
                 Try
@@ -148,7 +148,7 @@ Module Kamere
 
                         Dim fileContent As Byte() = MatToByteArray(frame)
 
-                        Using insertCommand As MySqlCommand = New MySqlCommand(insertQuery, connSettingsDatabase)
+                        Using insertCommand As MySqlCommand = New MySqlCommand(insertQuery, conn)
                             Using insertAdapter As MySqlDataAdapter = New MySqlDataAdapter(insertCommand)
 
                                 insertCommand.Parameters.AddWithValue("@ImageFile", fileContent)
@@ -175,7 +175,7 @@ Module Kamere
         End Try
 
 
-        connSettingsDatabase.Close()
+        conn.Close()
     End Function
     Private Function MatToByteArray(ByVal mat As Mat) As Byte()
         Using stream As New MemoryStream()

@@ -6,7 +6,7 @@ Module Products
     ''' the literal text 'NULL'. The min columns become the 'Donja Granica' headers and the plain
     ''' control columns the 'Gornja Granica' ones.
     ''' </summary>
-    Private queryTest = "SELECT ID as Sifra, naziv as Naziv, CASE WHEN aflatox = 1 THEN 'DA' WHEN aflatox = 0 THEN 'NE' END AS Aflatox, CASE WHEN primesa = 1 THEN 'DA' WHEN primesa = 0 THEN 'NE' END AS Primesa, CASE WHEN vlaga = 1 THEN 'DA' WHEN vlaga = 0 THEN 'NE' END AS Vlaga, CASE WHEN temperature = 1 THEN 'DA' WHEN temperature = 0 THEN 'NE' END AS Temperature, CASE WHEN hektolitar = 1 THEN 'DA' WHEN hektolitar = 0 THEN 'NE' END AS Hektolitar, aflatoxmincontrol as 'Aflatoxin Donja Granica', aflatoxcontrol as 'Aflatoxin Gornja Granica', vlagamincontrol as 'Vlaga Donja Granica', vlagacontrol as 'Vlaga Gornja Granica', primesamincontrol as 'Primesa Donja Granica', primesacontrol as 'Primesa Gornja Granica', temperaturamincontrol as 'Temp Donja Granica', TemperaturaControl as 'Temp Gornja Granica', hektolitarmincontrol as 'Hekto Donja Granica', hektolitarcontrol as 'Hekto Gornja Granica', CASE WHEN kategorija IS NULL OR kategorija = 'NULL' THEN 'Nema' ELSE kategorija END AS kategorija FROM artikli;"
+    Private queryAllProducts = "SELECT ID as Sifra, naziv as Naziv, CASE WHEN aflatox = 1 THEN 'DA' WHEN aflatox = 0 THEN 'NE' END AS Aflatox, CASE WHEN primesa = 1 THEN 'DA' WHEN primesa = 0 THEN 'NE' END AS Primesa, CASE WHEN vlaga = 1 THEN 'DA' WHEN vlaga = 0 THEN 'NE' END AS Vlaga, CASE WHEN temperature = 1 THEN 'DA' WHEN temperature = 0 THEN 'NE' END AS Temperature, CASE WHEN hektolitar = 1 THEN 'DA' WHEN hektolitar = 0 THEN 'NE' END AS Hektolitar, aflatoxmincontrol as 'Aflatoxin Donja Granica', aflatoxcontrol as 'Aflatoxin Gornja Granica', vlagamincontrol as 'Vlaga Donja Granica', vlagacontrol as 'Vlaga Gornja Granica', primesamincontrol as 'Primesa Donja Granica', primesacontrol as 'Primesa Gornja Granica', temperaturamincontrol as 'Temp Donja Granica', TemperaturaControl as 'Temp Gornja Granica', hektolitarmincontrol as 'Hekto Donja Granica', hektolitarcontrol as 'Hekto Gornja Granica', CASE WHEN kategorija IS NULL OR kategorija = 'NULL' THEN 'Nema' ELSE kategorija END AS kategorija FROM artikli;"
     ''' <summary>
     ''' queryData needs 17 elements. Index 0 is the name. Indexes 1 to 5 hold the flags for aflatox,
     ''' primesa, vlaga, temperature and hektolitar. Indexes 6 to 10 hold the upper limits for
@@ -130,7 +130,7 @@ Module Products
         Dim conn As New MySqlConnection(connSettingsDatabase)
         Dim success As Boolean = False
         Try
-            Using command As New MySqlCommand(queryTest, conn)
+            Using command As New MySqlCommand(queryAllProducts, conn)
                 Using adapter As New MySqlDataAdapter(command)
                     Dim dataTable As New DataTable
 

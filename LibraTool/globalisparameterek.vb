@@ -201,43 +201,43 @@ Module GlobalisParameterek
     End Function
 
     Public Sub LoadSettingsFile1()
-        Dim ServerDir, OsnovniPodaci As String
-        ServerDir = Application.StartupPath & "\settings.txt"
-        OsnovniPodaci = ""
-        If IO.File.Exists(ServerDir) = False Then
-            IO.File.Create(ServerDir).Dispose() ' Create the settings.txt
+        Dim SettingsPath, ServerAdresa As String
+        SettingsPath = Application.StartupPath & "\settings.txt"
+        ServerAdresa = ""
+        If IO.File.Exists(SettingsPath) = False Then
+            IO.File.Create(SettingsPath).Dispose() ' Create the settings.txt
             Dim connString As String = "server=127.0.0.1;database=;user=" & secrets.sqlUser & ";port=" & secrets.sqlPort & ";password=" & secrets.sqlPassword
-            Dim connAmbalaza As New MySqlConnection(connString)
+            Dim testConn As New MySqlConnection(connString)
             Try
-                connAmbalaza.Open()
-                OsnovniPodaci = "127.0.0.1"
-                connAmbalaza.Close()
+                testConn.Open()
+                ServerAdresa = "127.0.0.1"
+                testConn.Close()
             Catch ex As Exception
             End Try
 
 
             Dim writer As System.IO.StreamWriter
             writer = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & "\settings.txt", True)
-            writer.WriteLine(OsnovniPodaci)
+            writer.WriteLine(ServerAdresa)
             Try
                 writer.Close()
             Catch ex As Exception
             End Try
-            My.Settings.MYSQLSERVER = OsnovniPodaci
+            My.Settings.MYSQLSERVER = ServerAdresa
         Else
             Dim reader As System.IO.StreamReader
             reader = My.Computer.FileSystem.OpenTextFileReader(Application.StartupPath & "\settings.txt")
             Dim lineCounter As Integer = 1
             Do
                 If lineCounter = 1 Then
-                    OsnovniPodaci = reader.ReadLine()
-                    My.Settings.MYSQLSERVER = OsnovniPodaci
+                    ServerAdresa = reader.ReadLine()
+                    My.Settings.MYSQLSERVER = ServerAdresa
                 End If
                 If lineCounter = 2 Then
                     Exit Do
                 End If
                 lineCounter = lineCounter + 1
-            Loop Until OsnovniPodaci Is Nothing
+            Loop Until ServerAdresa Is Nothing
             reader.Close()
 
         End If
@@ -368,8 +368,8 @@ Module GlobalisParameterek
         Dim connected As Boolean = False
 
         Try
-            Using commad As New MySqlCommand(queryString, connnormal)
-                Using da As New MySqlDataAdapter(commad)
+            Using command As New MySqlCommand(queryString, connnormal)
+                Using da As New MySqlDataAdapter(command)
                     Dim dt As New DataTable
                     da.Fill(dt)
                     dataTable = dt
@@ -390,8 +390,8 @@ Module GlobalisParameterek
         Dim connected As Boolean = False
 
         Try
-            Using commad As New MySqlCommand(queryString, connSettings)
-                Using da As New MySqlDataAdapter(commad)
+            Using command As New MySqlCommand(queryString, connSettings)
+                Using da As New MySqlDataAdapter(command)
                     Dim dt As New DataTable
                     da.Fill(dt)
                     dataTable = dt
