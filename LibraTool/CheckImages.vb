@@ -6,7 +6,6 @@ Imports Emgu.CV.Structure
 Public Class CheckImages
 
     Private cameraCaptures As New List(Of Capture)
-    Dim loadingProgress As Integer = 0
 
     Private Sub CheckImages_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' If neither flag is set, both buttons keep their designer state.

@@ -17,14 +17,12 @@ Public Class DatabaseControl
     Dim database As String = My.Settings.my_sql_database
 
     Function openConnection()
-        Dim status As String = ""
 
 
         ' Every call makes a new connection object and replaces connM.
         connM = New MySqlConnection("server=" & serverIp & ";database=" & database & ";user=" & secrets.sqlUser & ";port=" & serverPort & ";password=" & secrets.sqlPassword & ";")
         Try
             connM.Open()
-            status = serverIp
             MessageBox.Show("Sikerult")
         Catch ex As Exception
             connM.Close()

@@ -82,7 +82,6 @@ Module Drivers
     Public Function getAllDrivers()
         Dim connSettingsDatabase As New MySqlConnection(GlobalisParameterek.connSettingsDatabase)
 
-        Dim askDriverDGVRestore As Boolean = False
 
         Try
             Using cmd As New MySqlCommand("SELECT * FROM vozaci", connSettingsDatabase)

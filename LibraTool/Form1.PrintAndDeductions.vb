@@ -410,7 +410,6 @@ Partial Public Class Form1
                 ' parameters carry only strings.
                 singleImage.ToBitmap.Save(ms, Imaging.ImageFormat.Jpeg)
                 Dim byteImage() As Byte = ms.ToArray()
-                Dim imageSizeMB As Double = byteImage.Length / 1024 / 1024
                 Dim SigBase64 As String = Convert.ToBase64String(byteImage)
 
                 Dim imageParam As New ReportParameter("image" + consumedImages.ToString(), SigBase64)

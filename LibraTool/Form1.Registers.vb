@@ -1,6 +1,5 @@
 Imports MySql.Data.MySqlClient
 Imports Emgu.CV
-Imports Emgu.CV.CvEnum
 Imports Emgu.CV.Structure
 Imports System.Drawing.Drawing2D
 Imports System.Linq.Expressions

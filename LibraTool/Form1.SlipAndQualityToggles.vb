@@ -32,7 +32,6 @@ Partial Public Class Form1
 
         Dim replacebrutto As String
         Dim replacetara As String
-        Dim pbrizbrojka As String
         Dim NazivFirmaRep As New ReportParameter("NazivFirma", GlobalisParameterek.printNaziv.ToString)
         Dim AdresaFirmaRep As New ReportParameter("AdresaFirma", GlobalisParameterek.printAdresa.ToString)
         Dim PIBRep As New ReportParameter("PIB", GlobalisParameterek.printPIB.ToString)
@@ -128,7 +127,6 @@ Partial Public Class Form1
         Else
             replacebrutto = GlobalisParameterek.printTara
             replacetara = GlobalisParameterek.printBrutto
-            pbrizbrojka = GlobalisParameterek.printTara
             PmerenjeKG = New ReportParameter("PMerenjeKG", replacebrutto)
             DmerenjeKG = New ReportParameter("DMerenjeKG", replacetara)
             TaraRep = New ReportParameter("Tara", GlobalisParameterek.printTara)
@@ -196,7 +194,6 @@ Partial Public Class Form1
 
                 replacebrutto = (GlobalisParameterek.printTara)
                 replacetara = (GlobalisParameterek.printBrutto)
-                pbrizbrojka = GlobalisParameterek.printTara
                 PmerenjeKG = New ReportParameter("PMerenjeKG", replacebrutto)
                 DmerenjeKG = New ReportParameter("DMerenjeKG", replacetara)
                 TaraRep = New ReportParameter("Tara", GlobalisParameterek.printTara)

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.IO.Ports
 Imports System.Management
 Imports Emgu.CV
-Imports Emgu.CV.CvEnum
 Imports Emgu.CV.Structure
 Imports Emgu.CV.UI
 Imports Guna.UI2.WinForms

@@ -11,7 +11,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public Function UpdateMerenjeForm()
-        Dim date1 As Date = Now()
         Dim currentUserID As String = Login.GetUser("ID")
         If Me.adgUnlockedMeasureHistory.SelectedRows.Count > 0 Then
             Dim isNormalMeasure As Boolean = False
@@ -36,7 +35,6 @@ Partial Public Class Form1
             conn.Close()
             ' Double.Parse throws on empty or non-numeric text, before anything is written.
             Dim newBrutto As Double = Double.Parse(Me.tbMeasureWeight.Text)
-            Dim newTara As Double = 0
             ' The first weighing is in brutto, or in tara for an empty truck. A higher second
             ' reading means the truck came in empty and left loaded, so the first reading is the
             ' tare. For example, first 12000 and now 30000 gives netto 18000.

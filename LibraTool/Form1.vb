@@ -1,4 +1,3 @@
-Imports AdvancedDataGridView
 Imports System.IO.Ports
 Imports System.Management
 Imports System.Data.OleDb
@@ -8,14 +7,12 @@ Imports System.Threading
 Imports System.Data
 Imports System.Web
 Imports Emgu.CV
-Imports Emgu.CV.CvEnum
 Imports Emgu.CV.UI
 Imports Emgu.CV.Structure
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Printing
 Imports Guna.UI2.WinForms
 Imports LibraTool.Form1
-Imports LibraTool.InputDevice
 Imports System.ComponentModel
 Imports Microsoft.Reporting.WinForms
 Imports System.Net.Http

@@ -23,7 +23,6 @@ Public Class FullViewImage
             printpreview.ShowDialog()
         End Using
         printDocument.Dispose()
-        Dim printdone As Boolean = False
     End Sub
     Public Sub printImageFromPictureBox(sender As Object, e As PrintPageEventArgs)
         If Me.ImageBox1.Image IsNot Nothing Then

@@ -9,7 +9,6 @@ Imports Newtonsoft.Json
 Imports System.Security.Cryptography
 Imports Emgu.CV.Structure
 Imports Emgu.CV
-Imports Emgu.CV.CvEnum
 Imports System.Drawing.Imaging
 
 Module Kamere
@@ -53,13 +52,10 @@ Module Kamere
         For Each c In camerasFromDB.Rows
 
             Dim camID = c(0)
-            Dim camIDerint = c(1).ToString
 
 
             Dim camLink = c(2).ToString
 
-            Dim delayTime As Integer = 3000  ' Delay time in milliseconds
-            Dim startTime As DateTime = DateTime.Now()
 
             Try
 
@@ -84,16 +80,13 @@ Module Kamere
 
 
         Dim aktualisKamera = 0
-        Dim aktualisKameraSor = 0
-        Dim aktualisKameraOszlop = 0
 
         For Each kamera In My.Settings.CamerasArray
             ' The entry's last character is the camera's ID; the rest is the capture source.
             kamera = kamera.Remove(kamera.Length - 1)
-            Dim link = kamera
 
 
-            Using capture As New Capture(link)
+            Using capture As New Capture(kamera)
 
                 Dim imageBox As New Emgu.CV.UI.ImageBox()
                 imageBox.SizeMode = PictureBoxSizeMode.Zoom
@@ -101,21 +94,21 @@ Module Kamere
                 imageBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 
 
-                imageBox.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                imageBox.Image = capture.QueryFrame().ToImage(Of Bgr, Byte)()
                 ' Placement follows list order: 0 top left, 1 top right, 2 bottom left, 3 bottom
                 ' right; other entries get no box.
                 If aktualisKamera = 0 Then
 
-                    ImageShow.ImageBox1.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                    ImageShow.ImageBox1.Image = capture.QueryFrame().ToImage(Of Bgr, Byte)()
                 ElseIf aktualisKamera = 1 Then
-                    ImageShow.ImageBox2.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                    ImageShow.ImageBox2.Image = capture.QueryFrame().ToImage(Of Bgr, Byte)()
 
                 ElseIf aktualisKamera = 2 Then
 
-                    ImageShow.ImageBox3.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                    ImageShow.ImageBox3.Image = capture.QueryFrame().ToImage(Of Bgr, Byte)()
 
                 ElseIf aktualisKamera = 3 Then
-                    ImageShow.ImageBox4.Image = CType(capture.QueryFrame().ToImage(Of Bgr, Byte)(), Image(Of Bgr, Byte))
+                    ImageShow.ImageBox4.Image = capture.QueryFrame().ToImage(Of Bgr, Byte)()
 
                 End If
 

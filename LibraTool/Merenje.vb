@@ -59,7 +59,6 @@ Module Merenje
         ' Left closed on purpose. Fill opens a closed connection itself and closes it again
         ' afterwards.
         Dim conn As New MySqlConnection(connNormalDatabase)
-        Dim IsSuccess As Boolean = False
         Try
             'Izvršavanje komande na bazi
             Using command As New MySqlCommand(unlockedMeasureQueryString, conn)
@@ -86,7 +85,6 @@ Module Merenje
 
     Function getLockedMerenje()
         Dim conn As New MySqlConnection(connNormalDatabase)
-        Dim IsSuccess As Boolean = False
         Try
             'Izvršavanje komande na bazi
             Using command As New MySqlCommand(lockedMeasureQueryString, conn)

@@ -59,7 +59,6 @@ Module OsnovniPodaci_controller
     ''' </summary>
     Public Function getComports()
 
-        Dim results As New DataTable()
 
 
         Dim conn As New MySqlConnection(connSettingsDatabase)

@@ -93,7 +93,6 @@ Module Partneri
     Public Function getAllPartners()
 
         Dim conn As New MySqlConnection(connSettingsDatabase)
-        Dim success As Boolean = False
         Try
             Using command As New MySqlCommand("SELECT * FROM partneri", conn)
                 Using adapter As New MySqlDataAdapter(command)

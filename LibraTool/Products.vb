@@ -128,7 +128,6 @@ Module Products
     Public Function getAllProducts()
 
         Dim conn As New MySqlConnection(connSettingsDatabase)
-        Dim success As Boolean = False
         Try
             Using command As New MySqlCommand(queryAllProducts, conn)
                 Using adapter As New MySqlDataAdapter(command)

@@ -83,7 +83,6 @@ Module Registration
 
 
         Dim conn As New MySqlConnection(connSettingsDatabase)
-        Dim success As Boolean = False
         Try
             Using command As New MySqlCommand("SELECT * FROM registracija", conn)
                 Using adapter As New MySqlDataAdapter(command)

@@ -363,17 +363,14 @@ Module GlobalisParameterek
     ''' connection itself.
     ''' </summary>
     Public Function getDataFromNormal(queryString)
-        Dim dataTable As DataTable
         Dim connnormal As New MySqlConnection(connNormalDatabase)
-        Dim connected As Boolean = False
 
         Try
             Using command As New MySqlCommand(queryString, connnormal)
                 Using da As New MySqlDataAdapter(command)
                     Dim dt As New DataTable
                     da.Fill(dt)
-                    dataTable = dt
-                    Return dataTable
+                    Return dt
                 End Using
             End Using
         Catch ex As Exception
@@ -385,17 +382,14 @@ Module GlobalisParameterek
     ''' Works like getDataFromNormal, against the settings database.
     ''' </summary>
     Public Function getDataFromSettings(queryString)
-        Dim dataTable As DataTable
         Dim connSettings As New MySqlConnection(connSettingsDatabase)
-        Dim connected As Boolean = False
 
         Try
             Using command As New MySqlCommand(queryString, connSettings)
                 Using da As New MySqlDataAdapter(command)
                     Dim dt As New DataTable
                     da.Fill(dt)
-                    dataTable = dt
-                    Return dataTable
+                    Return dt
                 End Using
             End Using
         Catch ex As Exception
@@ -488,7 +482,6 @@ Module GlobalisParameterek
 
         sendFunction.Invoke(queryData)
 
-        Dim dictionary As New Dictionary(Of String, String)
         textbox.Clear()
 
         ' The first tab is selected only after a weighing is flagged through newDataFromMeasure.
@@ -554,7 +547,7 @@ Module GlobalisParameterek
             Dim IP As String = Dns.GetHostEntry(ComputerName).AddressList(0).ToString
             Dim SQLKiir As New MySqlCommand("INSERT INTO Logovanje (Operater,ComputerName,IP,Vreme,Verzio,Operacije) VALUES (@Operater,@ComputerName,@IP,@Vreme,@Verzio,@Operacije)", connSettings)
             SQLKiir.Parameters.AddWithValue("@Operater", Login.GetUser("ID"))
-            SQLKiir.Parameters.AddWithValue("@ComputerName", Environment.MachineName.ToString)
+            SQLKiir.Parameters.AddWithValue("@ComputerName", Environment.MachineName)
             SQLKiir.Parameters.AddWithValue("@IP", IP)
             SQLKiir.Parameters.AddWithValue("@Vreme", DateAndTime.Now)
             SQLKiir.Parameters.AddWithValue("@Verzio", My.Application.Info.Version.ToString)
@@ -714,10 +707,8 @@ Module GlobalisParameterek
     ''' </summary>
     Public Async Function GetUltimaTezinaVageAsync(tipVaga As String) As Task(Of Double)
         Dim result As Double = 0.0
-        Dim query As String = GlobalisParameterek.connNormalDatabase
-
         Try
-            Using conn As New MySqlConnection(query)
+            Using conn As New MySqlConnection(GlobalisParameterek.connNormalDatabase)
                 Await conn.OpenAsync()
                 ' Filtering on tipvaga and vreme and ordering by ID fits the idx_tipvaga_vreme_id
                 ' index created in CreateOrLoadDatabase.
