@@ -35,5 +35,5 @@ Partial Class EditMeasure
     Friend WithEvents lbNewPartner As System.Windows.Forms.Label
     Friend WithEvents tbWeightOwner As System.Windows.Forms.TextBox
     Friend WithEvents Guna2WinProgressIndicator5 As Guna.UI2.WinForms.Guna2WinProgressIndicator
-    Friend WithEvents GunaControlBox1 As Guna.UI2.WinForms.GunaControlBox
+    Friend WithEvents GunaControlBox1 As Guna.UI2.WinForms.Guna2ControlBox
 End Class

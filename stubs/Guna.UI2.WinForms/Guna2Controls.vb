@@ -511,7 +511,7 @@ Namespace Guna.UI2.WinForms
         End Sub
     End Class
 
-    Public Class GunaControlBox
+    Public Class Guna2ControlBox
         Inherits Control
     End Class
 
