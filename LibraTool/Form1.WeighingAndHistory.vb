@@ -326,7 +326,6 @@ Partial Public Class Form1
     ''' </summary>
     Sub Vaga2()
 
-        Dim Character As Char
         Dim VagaStatus As String
 
         Dim jj As Integer = 0
@@ -348,13 +347,6 @@ Partial Public Class Form1
                 End While
 
                 For i As Integer = 1 To 100
-
-                    Dim ttt As Integer
-                    Try
-                        Character = Chr(bBuffer(i))
-                    Catch ex As Exception
-                    End Try
-                    ttt = bBuffer(i)
 
                     ' Byte 64 is '@'. The five bytes at i-6 to i-2 are ASCII digits of the weight,
                     ' most significant first, and byte i-1 is not used. For example,

@@ -27,10 +27,6 @@ Partial Public Class Form1
     ''' </summary>
     Private artikli As DataTable
     ''' <summary>
-    ''' Starts at 0 until first assigned.
-    ''' </summary>
-    Private stopervalue As Integer
-    ''' <summary>
     ''' A single As clause types all three names, so each is a TabPage and each starts as Nothing.
     ''' </summary>
     Dim tabPrint0, tabPrint1, tabPrint2 As TabPage
