@@ -427,6 +427,7 @@ Partial Public Class Form1
         ' The slots this weighing does not fill are emptied, so no earlier weighing's picture stays.
         For i = consumedImages To 8
             RVVagarskaPotvrda.LocalReport.SetParameters(New ReportParameter("image" & i, ""))
+            RVVagarskaPotvrda.RefreshReport()
         Next
 
     End Sub

@@ -78,7 +78,9 @@ Public Class PrintTests
         Dim list = f.RVVagarskaList.LocalReport.GetParameters()
         Assert.Equal({"20000", "30000", "-100", "-100", "9900"},
                      {"PMerenjeKG", "DMerenjeKG", "PrimesaMinusKG", "UkupnoBonifikacija", "UkupnoNetto"}.Select(Function(n) list(n).Values(0)))
-        Assert.Equal("", f.RVVagarskaPotvrda.LocalReport.GetParameters()("image1").Values(0))
+        ' The confirmation as its viewer draws it (the lines of its last RefreshReport).
+        Dim shown As List(Of String) = f.RVVagarskaPotvrda.GetType().GetField("_lines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.RVVagarskaPotvrda)
+        Assert.Contains("image1: ", shown)
     End Sub
 
     <Fact>
